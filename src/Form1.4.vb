@@ -63,20 +63,20 @@ Partial Public Class Form1
                         If c = 1 Then
                             Dim veri As String
                             veri = sr.ReadLine
-                            ComboBox1.Text = sifre.sifrecoz(veri, "SITE_KEY_PLACEHOLDER")
+                            ComboBox1.Text = sifre.sifrecoz(veri, "YOUR_ENCRYPTION_KEY")
                             gs = ComboBox1.Text
                         End If
 
                         If c = 2 Then
                             Dim ky1 As String
                             ky1 = sr.ReadLine
-                            TextBox2.Text = sifre.sifrecoz(ky1, "SITE_KEY_PLACEHOLDER")
+                            TextBox2.Text = sifre.sifrecoz(ky1, "YOUR_ENCRYPTION_KEY")
                             gk = TextBox2.Text
                         End If
                         If c = 3 Then
                             Dim ky2 As String
                             ky2 = sr.ReadLine
-                            TextBox3.Text = sifre.sifrecoz(ky2, "SITE_KEY_PLACEHOLDER")
+                            TextBox3.Text = sifre.sifrecoz(ky2, "YOUR_ENCRYPTION_KEY")
                             gk = TextBox2.Text
                         End If
                     End While

@@ -114,7 +114,7 @@ Partial Public Class Form1
         If Not IsPlainFileName(lvwRemote.SelectedItems(0).Text) Then
             Exit Sub
         End If
-        Form3.Show()
+        Form2.Show()
         ' The file is downloaded to a copy of the same name in the user's AppData folder, and the
         ' editor reads that copy.
         Dim dosyax As New FileInfo(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) + "\" + lvwRemote.SelectedItems(0).Text)
@@ -125,7 +125,7 @@ Partial Public Class Form1
 
         ' With encoding detection on, a byte order mark in the file overrides dformat.
         Dim Dosya1 As New System.IO.StreamReader(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) + "\" + lvwRemote.SelectedItems(0).Text, dformat, True)
-        Form3.RichTextBox1.Text = Dosya1.ReadToEnd
+        Form2.RichTextBox1.Text = Dosya1.ReadToEnd
         Dosya1.Close()
 
 
@@ -137,7 +137,7 @@ Partial Public Class Form1
         End If
         kaydos = dosyao
 
-        Form3.Text = dosyao
+        Form2.Text = dosyao
     End Sub
 
     Private Sub MenuStrip1_ItemClicked(sender As Object, e As ToolStripItemClickedEventArgs) Handles MenuStrip1.ItemClicked
@@ -237,16 +237,16 @@ Partial Public Class Form1
                 ' lines, each stored encrypted.
                 If count = 1 Then
                     m = texts.ReadLine
-                    ComboBox1.Text = sifre.sifrecoz(m, "ENCRYPTION_KEY_PLACEHOLDER")
+                    ComboBox1.Text = sifre.sifrecoz(m, "YOUR_ENCRYPTION_KEY")
                 End If
                 If count = 2 Then
                     m = texts.ReadLine
-                    TextBox2.Text = sifre.sifrecoz(m, "ENCRYPTION_KEY_PLACEHOLDER")
+                    TextBox2.Text = sifre.sifrecoz(m, "YOUR_ENCRYPTION_KEY")
                     gk = TextBox2.Text
                 End If
                 If count = 3 Then
                     m = texts.ReadLine
-                    TextBox3.Text = sifre.sifrecoz(m, "ENCRYPTION_KEY_PLACEHOLDER")
+                    TextBox3.Text = sifre.sifrecoz(m, "YOUR_ENCRYPTION_KEY")
                     gp = TextBox3.Text
                 End If
             End While

@@ -6,8 +6,6 @@ Imports System.Runtime.InteropServices
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Private Property client As FtpClient
-
     ''' <summary>
     ''' Downloads a remote folder and all its subfolders into fd.SelectedPath, level by level, and
     ''' stops at the next file boundary once iptal is set.

@@ -235,17 +235,17 @@ Partial Public Class Form1
                         sira += 1
                         If sira = 1 Then
                             kaydedilen_metin = oku.ReadLine
-                            ComboBox1.Text = sifre.sifrecoz(kaydedilen_metin, "YOUR_KEY_HERE")
+                            ComboBox1.Text = sifre.sifrecoz(kaydedilen_metin, "YOUR_ENCRYPTION_KEY")
                             gs = ComboBox1.Text
                         End If
                         If sira = 2 Then
                             kaydedilen_metin = oku.ReadLine
-                            TextBox2.Text = sifre.sifrecoz(kaydedilen_metin, "YOUR_KEY_HERE")
+                            TextBox2.Text = sifre.sifrecoz(kaydedilen_metin, "YOUR_ENCRYPTION_KEY")
                             gk = TextBox2.Text
                         End If
                         If sira = 3 Then
                             kaydedilen_metin = oku.ReadLine
-                            TextBox3.Text = sifre.sifrecoz(kaydedilen_metin, "YOUR_KEY_HERE")
+                            TextBox3.Text = sifre.sifrecoz(kaydedilen_metin, "YOUR_ENCRYPTION_KEY")
                             gk = TextBox2.Text
                         End If
 

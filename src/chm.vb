@@ -1,0 +1,5 @@
+''' <summary>
+''' Form1 keeps one (chmode) and calls nothing on it.
+''' </summary>
+Public Class chm
+End Class
