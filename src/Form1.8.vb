@@ -358,7 +358,7 @@ Partial Public Class Form1
 
             Dialog4.TextBox4.Text = fd.SelectedPath & lw.SelectedItems(0).Text
 
-            Dialog4.TextBox3.Text = Double.Parse(qsize.ToString("0,0", System.Globalization.CultureInfo.InvariantCulture).ToString) & " KB (" & qsize.ToString("0,0", System.Globalization.CultureInfo.InvariantCulture).ToString & " bayt)"
+            Dialog4.TextBox3.Text = Double.Parse(CLng(qsize / 1024).ToString("0,0", System.Globalization.CultureInfo.InvariantCulture).ToString) & " KB (" & qsize.ToString("0,0", System.Globalization.CultureInfo.InvariantCulture).ToString & " bayt)"
 
             Dialog4.TextBox5.Text = dinfo.LastWriteTime
 
@@ -384,7 +384,7 @@ Partial Public Class Form1
 
             Dialog4.TextBox4.Text = fd.SelectedPath & lw.SelectedItems(0).Text
 
-            Dialog4.TextBox3.Text = Double.Parse(file.Length.ToString("0,0", System.Globalization.CultureInfo.InvariantCulture).ToString) & " KB (" & file.Length.ToString("0,0", System.Globalization.CultureInfo.InvariantCulture).ToString & " bayt)"
+            Dialog4.TextBox3.Text = Double.Parse(CLng(file.Length / 1024).ToString("0,0", System.Globalization.CultureInfo.InvariantCulture).ToString) & " KB (" & file.Length.ToString("0,0", System.Globalization.CultureInfo.InvariantCulture).ToString & " bayt)"
 
             Dialog4.TextBox5.Text = file.LastWriteTime
 
