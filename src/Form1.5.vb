@@ -519,9 +519,10 @@ devam2:
         For g As Integer = liste.Count To 1 Step -1
 
             Dim b() As String
-            ' b(1) is the text after the first occurrence of I2 followed by a backslash. Example:
-            ' liste(g) "C:\src\site\img\icons" with I2 "site" gives b(1) "img\icons".
-            b = Split(liste(g), I2 & "\")
+            ' b(1) is the text after the first occurrence of I2 followed by the folder separator
+            ' (a backslash on Windows). Example: liste(g) "C:\src\site\img\icons" with I2 "site"
+            ' gives b(1) "img\icons".
+            b = Split(liste(g), I2 & IO.Path.DirectorySeparatorChar)
 
             ' client.CurrentDirectory is reset to tut at the end of every pass, so each target is
             ' built from the starting remote folder.

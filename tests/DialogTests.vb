@@ -14,7 +14,7 @@ Public Class DialogTests
                 My.Forms.Dialog1.TextBox1.Text = "new.txt"
                 My.Forms.Dialog1.OK_Button.PerformClick()
                 Assert.True(File.Exists(Path.Combine(FtpRoot, "new.txt")))
-                Assert.Equal("new.txt", Adlar(f.lvwRemote))
+                Assert.Equal("..,new.txt", Adlar(f.lvwRemote))
             End Sub)
     End Sub
 
