@@ -394,7 +394,7 @@ try_again:
                         ' iptal is checked before each file, so a stop takes effect between
                         ' uploads and never during one.
                         If iptal = True Then
-                            Exit Sub
+                            GoTo durdu
                         End If
                         Dim dosyaismi As String = fd.SelectedPath + "\" + lw.SelectedItems.Item(i).Text + "\" + sdf.Name
                         Dim hedefs As New FileInfo(dosyaismi)
@@ -474,7 +474,7 @@ ilerle:
                     TextBox1.AppendText(hedef.Name + Environment.NewLine)
                     Label4.Text = hedef.Name
                     If iptal = True Then
-                        Exit Sub
+                        GoTo durdu
                     End If
                     client.Upload(hedef, "")
 
@@ -484,7 +484,7 @@ devam2:
 
             Next
 
-
+durdu:
             If iptal = True Then
                 TextBox1.AppendText("Stopped" + Environment.NewLine)
             Else

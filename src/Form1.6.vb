@@ -32,7 +32,7 @@ Partial Public Class Form1
         ' WebException here.
         myftpresp = ftpreq1.GetResponse() 'Bağlantı sağlanıyor
         LS("")
-        ListRemoteDirectory(yol2)
+        ListRemoteDirectory("/" & yol2)
 
     End Sub
 
@@ -150,6 +150,7 @@ Partial Public Class Form1
 
 
     Private Sub DownloadToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DownloadToolStripMenuItem.Click
+        iptal = False
         TextBox1.AppendText("Copying..." + Environment.NewLine)
         If lvwRemote.SelectedItems.Count > 0 Then
 
@@ -226,7 +227,7 @@ Partial Public Class Form1
 
 
     Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox1.SelectedIndexChanged
-        If Directory.Exists(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) + "/sf/") Then
+        If File.Exists(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) + "/sf/" + ComboBox1.Text) Then
             Dim fs As New FileStream(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) + "/sf/" + ComboBox1.Text, FileMode.Open)
             Dim texts As New StreamReader(fs)
             Dim count As Integer

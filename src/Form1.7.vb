@@ -67,7 +67,7 @@ Partial Public Class Form1
             If fr.FileType = FtpFileInfo.DirectoryEntryTypes.File Then
 
                 If iptal = True Then
-                    Exit Sub
+                    GoTo durdu
 
                 End If
                 indirdres = fd.SelectedPath & "\" & folder
@@ -126,7 +126,7 @@ Partial Public Class Form1
 
         ' With no subfolders, the download ends after the files of this folder.
         If klsr.Count = 0 Then
-            If iptal = True Then Exit Sub
+            If iptal = True Then GoTo durdu
 
         ElseIf klsr.Count > 0 Then
 
@@ -163,7 +163,7 @@ Partial Public Class Form1
                         Else
                             Dim dizin As Object = izin & w & "/" & fr.FileName
                             If iptal = True Then
-                                Exit Sub
+                                GoTo durdu
                             End If
                             Dim reqftp As FtpWebRequest
                             reqftp = FtpWebRequest.Create(dizin)
@@ -223,6 +223,7 @@ Partial Public Class Form1
                 Next
             Loop
         End If
+durdu:
         client.CurrentDirectory = gdizin
         ProgressBar1.PerformStep()
         Timer1.Enabled = True

@@ -17,7 +17,7 @@ Public Class Form2
         Dim i As Integer = rtb.Text.LastIndexOf(searchtext)
         While index <= i
 
-            rtb.Find(searchtext, index, start, RichTextBoxFinds.WholeWord)
+            rtb.Select(rtb.Find(searchtext, index, start, RichTextBoxFinds.WholeWord), searchtext.Length)
             rtb.SelectionFont = fnt1
             rtb.SelectionLength = searchtext.Length
             rtb.SelectionColor = Color.White

@@ -56,4 +56,209 @@ Public Class RemoteTests
             End Sub)
     End Sub
 
+    <Fact>
+    Sub DragAndDrop_UploadsDropsAndDownloadsOnLw()
+        Run(Sub()
+                Dim f As Form1 = Baglan("r.txt")
+                Dim disari As String = YerelKlasor()
+                Yap(disari, "in.txt", "dd1/a.txt", "dd1/s/b.txt")
+                Dim veri As New DataObject(DataFormats.FileDrop, {Path.Combine(disari, "in.txt"), Path.Combine(disari, "dd1")})
+                Olay(f.lvwRemote, "OnDragDrop", New DragEventArgs(veri, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
+                For Each p As String In {"in.txt", "dd1/a.txt", "dd1/s/b.txt"}
+                    Assert.Equal("text of " & p, File.ReadAllText(Path.Combine(FtpRoot, p)))
+                Next
+                Yap(f.fd.SelectedPath, "lw.txt")
+                Tus(f.lw, Keys.F5)
+                Sec(f.lw, "lw.txt")
+                Olay(f.lvwRemote, "OnDragDrop", New DragEventArgs(New DataObject("ulas"), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
+                Assert.True(File.Exists(Path.Combine(FtpRoot, "lw.txt")))
+                Sec(f.lvwRemote, "r.txt")
+                Olay(f.lw, "OnDragDrop", New DragEventArgs(New DataObject("ulas"), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
+                Assert.Equal("text of r.txt", File.ReadAllText(Path.Combine(f.fd.SelectedPath, "r.txt")))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Sub Download_FilesAndFoldersThenListsLocalFolder()
+        Run(Sub()
+                Dim f As Form1 = Baglan("r.txt", "dl/a.txt", "dl/s/b.txt", "dl/s/t/c.txt", "x/y.txt")
+                Sec(f.lvwRemote, "r.txt", "dl")
+                f.Button8.PerformClick()
+                For Each p As String In {"r.txt", "dl/a.txt", "dl/s/b.txt", "dl/s/t/c.txt"}
+                    Assert.Equal("text of " & p, File.ReadAllText(Path.Combine(f.fd.SelectedPath, p)))
+                Next
+                Assert.Equal("dl,r.txt", Adlar(f.lw))
+                Sec(f.lvwRemote, "x")
+                f.DownloadToolStripMenuItem1.PerformClick()
+                Assert.True(File.Exists(Path.Combine(f.fd.SelectedPath, "x/y.txt")))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Sub Delete_FilesAndFoldersWithMenuAndKey()
+        Run(Sub()
+                Dim f As Form1 = Baglan("k.txt", "del/a.txt", "del/s/b.txt", "del/s/t/", "keep.txt", "gone.txt")
+                Sec(f.lvwRemote, "k.txt", "del")
+                f.SilToolStripMenuItem.PerformClick()
+                Assert.Equal("..,gone.txt,keep.txt", Adlar(f.lvwRemote))
+                Assert.False(Directory.Exists(Path.Combine(FtpRoot, "del")))
+                Sec(f.lvwRemote, "gone.txt")
+                Tus(f.lvwRemote, Keys.Delete)
+                Assert.Equal("..,keep.txt", Adlar(f.lvwRemote))
+                Assert.False(File.Exists(Path.Combine(FtpRoot, "gone.txt")))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Sub CreateFolder_AtRootAndInSubfolder()
+        Run(Sub()
+                Dim f As Form1 = Baglan("a/a/inner.txt")
+                Cevapla("=")
+                f.KlasörOluşturToolStripMenuItem.PerformClick()
+                Assert.Equal("..,a", Adlar(f.lvwRemote))
+                Cevapla("=kok")
+                f.KlasörOluşturToolStripMenuItem.PerformClick()
+                Assert.Equal("..,a,kok", Adlar(f.lvwRemote))
+                Sec(f.lvwRemote, "a")
+                Olay(f.lvwRemote, "OnDoubleClick", EventArgs.Empty)
+                Cevapla("=yeni")
+                f.KlasörOluşturToolStripMenuItem.PerformClick()
+                Assert.True(Directory.Exists(Path.Combine(FtpRoot, "a/yeni")))
+                Assert.Equal("..,a,yeni", Adlar(f.lvwRemote))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Sub RenameWithF2_EmptyOrCancelledRenamesNothing()
+        Run(Sub()
+                Dim f As Form1 = Baglan("n.txt")
+                Sec(f.lvwRemote, "n.txt")
+                Tus(f.lvwRemote, Keys.F2)
+                Assert.True(f.lvwRemote.LabelEdit)
+                Dim i As Integer = f.lvwRemote.SelectedItems(0).Index
+                Olay(f.lvwRemote, "OnAfterLabelEdit", New LabelEditEventArgs(i, Nothing))
+                Olay(f.lvwRemote, "OnAfterLabelEdit", New LabelEditEventArgs(i, ""))
+                Assert.True(File.Exists(Path.Combine(FtpRoot, "n.txt")))
+                Olay(f.lvwRemote, "OnAfterLabelEdit", New LabelEditEventArgs(i, "m.txt"))
+                Assert.True(File.Exists(Path.Combine(FtpRoot, "m.txt")))
+                Assert.Equal("..,m.txt", Adlar(f.lvwRemote))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Sub Chmod_ShowsPermissionsInOctal()
+        Run(Sub()
+                Dim f As Form1 = Baglan("p.txt", "q.sh")
+                Process.Start("chmod", "750 " & Path.Combine(FtpRoot, "q.sh")).WaitForExit()
+                f.ChmodToolStripMenuItem.PerformClick()
+                Assert.Equal("Chmod", f.lvwRemote.Columns(2).Text)
+                Assert.Equal("644", f.lvwRemote.FindItemWithText("p.txt").SubItems(2).Text)
+                Assert.Equal("750", f.lvwRemote.FindItemWithText("q.sh").SubItems(2).Text)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Sub ViewModes_OfBothLists()
+        Run(Sub()
+                Dim f As Form1 = Basla(YerelKlasor())
+                f.BüyükSimgelerToolStripMenuItem.PerformClick()
+                Assert.Equal(View.LargeIcon, f.lvwRemote.View)
+                f.KüçükSimgelerToolStripMenuItem.PerformClick()
+                Assert.Equal(View.SmallIcon, f.lvwRemote.View)
+                f.ListeToolStripMenuItem.PerformClick()
+                Assert.Equal(View.List, f.lvwRemote.View)
+                f.AyrıntılarToolStripMenuItem.PerformClick()
+                Assert.Equal(View.Details, f.lvwRemote.View)
+                f.BüyükSiToolStripMenuItem.PerformClick()
+                Assert.Equal(View.LargeIcon, f.lw.View)
+                f.KüçükSimgelerToolStripMenuItem1.PerformClick()
+                Assert.Equal(View.SmallIcon, f.lw.View)
+                f.ListeToolStripMenuItem1.PerformClick()
+                Assert.Equal(View.List, f.lw.View)
+                f.AyrıntılarToolStripMenuItem1.PerformClick()
+                Assert.Equal(View.Details, f.lw.View)
+            End Sub)
+    End Sub
+
+    ''' <summary>Clicks Stop (PictureBox2) at the program's first DoEvents.</summary>
+    Private Sub DurdurHemen(ByVal f As Form1)
+        Dim t As New Windows.Forms.Timer With {.Interval = 1}
+        AddHandler t.Tick, Sub()
+                               t.Stop()
+                               Olay(f.PictureBox2, "OnClick", EventArgs.Empty)
+                           End Sub
+        t.Start()
+    End Sub
+
+    <Fact>
+    Sub Stop_EndsUploadAndDownloadBeforeNextFile()
+        Run(Sub()
+                Dim f As Form1 = Baglan("dn/1.txt", "dn/2.txt", "dn/3.txt")
+                Yap(f.fd.SelectedPath, "up/1.txt", "up/2.txt", "up/3.txt")
+                Tus(f.lw, Keys.F5)
+                Sec(f.lw, "up")
+                DurdurHemen(f)
+                f.Button4.PerformClick()
+                Assert.Single(Directory.GetFiles(Path.Combine(FtpRoot, "up")))
+                Sec(f.lvwRemote, "dn")
+                DurdurHemen(f)
+                f.Button8.PerformClick()
+                Assert.Empty(Directory.GetFiles(Path.Combine(f.fd.SelectedPath, "dn")))
+                f.Button8.PerformClick()
+                Assert.Equal(3, Directory.GetFiles(Path.Combine(f.fd.SelectedPath, "dn")).Length)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Sub OpenInExplorer_GivesStandInTheSiteUrl()
+        Run(Sub()
+                Dim f As Form1 = Baglan()
+                Dim kayit As String = Environment.GetEnvironmentVariable("EXPLORER_LOG")
+                File.Delete(kayit)
+                Olay(f.PictureBox5, "OnClick", EventArgs.Empty)
+                For i As Integer = 1 To 50
+                    If File.Exists(kayit) Then Exit For
+                    Threading.Thread.Sleep(100)
+                Next
+                Assert.Equal("ftp://demo:demo@127.0.0.1:2121", File.ReadAllText(kayit).Trim())
+            End Sub)
+    End Sub
+
+    <Fact>
+    Sub DeleteSavedSite_RemovesFileAndEntry()
+        Run(Sub()
+                Dim f As Form1 = Baglan()
+                f.HesabıSilToolStripMenuItem.PerformClick()
+                Assert.False(File.Exists(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "sf", "127.0.0.1:2121")))
+                Assert.DoesNotContain("127.0.0.1:2121", f.ComboBox1.Items.Cast(Of String))
+                Cevapla("OK")
+                f.HesabıSilToolStripMenuItem.PerformClick()
+                Assert.Equal("Choose a site before", Sorular.Single())
+            End Sub)
+    End Sub
+
+    <Fact>
+    Sub Editor_HighlightsMatchesAndShowsLine()
+        Run(Sub()
+                Dim ed As Form2 = My.Forms.Form2
+                ed.Show()
+                ed.RichTextBox1.Text = "ab cd" & vbLf & "x ab" & vbLf & "last"
+                ed.TextBox1.Text = "ab"
+                ed.Button1.PerformClick()
+                For Each i As Integer In {0, 8}
+                    ed.RichTextBox1.Select(i, 2)
+                    Assert.Equal(Color.White.ToArgb(), ed.RichTextBox1.SelectionColor.ToArgb())
+                    Assert.True(ed.RichTextBox1.SelectionFont.Bold)
+                Next
+                ed.RichTextBox1.Select(3, 2)
+                Assert.False(ed.RichTextBox1.SelectionFont.Bold)
+                ed.RichTextBox1.Select(12, 0)
+                Dim bitis As Date = Date.Now.AddMilliseconds(400)
+                While Date.Now < bitis
+                    Application.DoEvents()
+                End While
+                Assert.Equal("3", ed.Text1.Text)
+            End Sub)
+    End Sub
+
 End Class
