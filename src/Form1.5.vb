@@ -88,7 +88,7 @@ Partial Public Class Form1
         If lw.SelectedItems.Item(0).ImageIndex = 0 Then
             My.Computer.FileSystem.RenameDirectory(fd.SelectedPath + lw.SelectedItems.Item(0).Text, e.Label)
             ' F5 is routed through lw_KeyDown to rebuild the list after a folder rename.
-            SendKeys.Send("{F5}")
+            lw_KeyDown(lw, New KeyEventArgs(Keys.F5))
 
         Else
             My.Computer.FileSystem.RenameFile(fd.SelectedPath + lw.SelectedItems.Item(0).Text, e.Label)

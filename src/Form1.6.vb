@@ -203,7 +203,7 @@ Partial Public Class Form1
             ' The icon was just added to the image list, so its index is the last one.
             lw.Items.Add(New ListViewItem(lwi, ımageList1.Images.Count - 1))
         Next
-        SendKeys.Send("{F5}")
+        lw_KeyDown(lw, New KeyEventArgs(Keys.F5))
 
     End Sub
 

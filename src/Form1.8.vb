@@ -442,8 +442,8 @@ Partial Public Class Form1
 
 
         Next
-        ' The list is refreshed by simulating an F5 key press.
-        SendKeys.Send("{F5}")
+        ' The list is rebuilt through lw_KeyDown's F5 branch.
+        lw_KeyDown(lw, New KeyEventArgs(Keys.F5))
     End Sub
 
     Private Sub KlasörOluşturToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles KlasörOluşturToolStripMenuItem1.Click
@@ -451,7 +451,7 @@ Partial Public Class Form1
         Dim name As String = InputBox("Klasör Adı:")
         If name = "" Then Exit Sub
         System.IO.Directory.CreateDirectory(fd.SelectedPath & name)
-        SendKeys.Send("{F5}")
+        lw_KeyDown(lw, New KeyEventArgs(Keys.F5))
     End Sub
 
     ''' <summary>
@@ -501,7 +501,7 @@ Partial Public Class Form1
             tasi = False
             tasiyap()
 
-            SendKeys.Send("{F5}")
+            lw_KeyDown(lw, New KeyEventArgs(Keys.F5))
             Exit Sub
 
         End If
@@ -555,7 +555,7 @@ Partial Public Class Form1
 
         Next
 
-        SendKeys.Send("{F5}")
+        lw_KeyDown(lw, New KeyEventArgs(Keys.F5))
         YapıştırToolStripMenuItem.Enabled = False
     End Sub
 

@@ -52,14 +52,13 @@ Partial Public Class Form1
                                             MsgBoxStyle.YesNo)
                 If Not (res = MsgBoxResult.Yes) Then Continue For
 
-                copy(n).MoveTo(fd.SelectedPath & copy2(n), True)
+                FileIO.FileSystem.MoveFile(copy(n).FullName, fd.SelectedPath & copy2(n), True)
             Else
                 copy(n).MoveTo(fd.SelectedPath & copy2(n))
             End If
         Next
-        ' SendKeys goes to whichever window is active, so this refresh depends on the form still
-        ' having focus.
-        SendKeys.Send("{F5}")
+        ' The list is rebuilt through lw_KeyDown's F5 branch.
+        lw_KeyDown(lw, New KeyEventArgs(Keys.F5))
         YapıştırToolStripMenuItem.Enabled = False
 
     End Sub
@@ -85,12 +84,12 @@ Partial Public Class Form1
             ' RenameDirectory and RenameFile take a bare name, not a path, so the item stays in
             ' the same folder.
             My.Computer.FileSystem.RenameDirectory(fd.SelectedPath & lw.SelectedItems(0).Text, newname2)
-            SendKeys.Send("{F5}")
+            lw_KeyDown(lw, New KeyEventArgs(Keys.F5))
 
         Else
             newname = InputBox("New Name", "Rename", fi.Name)
             My.Computer.FileSystem.RenameFile(fd.SelectedPath & lw.SelectedItems(0).Text, newname)
-            SendKeys.Send("{F5}")
+            lw_KeyDown(lw, New KeyEventArgs(Keys.F5))
         End If
 
 

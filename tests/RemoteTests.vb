@@ -87,7 +87,7 @@ Public Class RemoteTests
                 For Each p As String In {"r.txt", "dl/a.txt", "dl/s/b.txt", "dl/s/t/c.txt"}
                     Assert.Equal("text of " & p, File.ReadAllText(Path.Combine(f.fd.SelectedPath, p)))
                 Next
-                Assert.Equal("dl,r.txt", Adlar(f.lw))
+                Assert.Equal("dl,r.txt", Adlar(f.lw, True))
                 Sec(f.lvwRemote, "x")
                 f.DownloadToolStripMenuItem1.PerformClick()
                 Assert.True(File.Exists(Path.Combine(f.fd.SelectedPath, "x/y.txt")))

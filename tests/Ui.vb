@@ -34,6 +34,7 @@ Module Ui
                           Catch ex As Exception
                               hata = ExceptionDispatchInfo.Capture(ex)
                           End Try
+                          If cevapci IsNot Nothing Then cevapci.Stop()
                           For Each fr As Form In Application.OpenForms.Cast(Of Form).ToList()
                               fr.Dispose()
                           Next
@@ -86,12 +87,14 @@ Module Ui
     End Sub
 
     ''' <summary>
-    ''' A new start of the program: the old main window goes, and Form1 opens on the local folder.
+    ''' A new start of the program: the old main window closes, the settings are read again and
+    ''' Form1 opens on the local folder (or the one in My.Settings.fp when yerel is Nothing).
     ''' </summary>
     Function Basla(ByVal yerel As String) As Form1
-        If My.Forms.Form1 IsNot Nothing Then My.Forms.Form1.Dispose()
+        If My.Forms.Form1 IsNot Nothing Then My.Forms.Form1.Close()
         My.Forms.Form1 = Nothing
-        My.Settings.fp = yerel
+        My.Settings.Reload()
+        If yerel IsNot Nothing Then My.Settings.fp = yerel
         Dim f As Form1 = My.Forms.Form1
         f.Show()
         Application.DoEvents()
@@ -126,6 +129,7 @@ Module Ui
 
     ''' <summary>The texts of the prompts that Cevapla answered.</summary>
     Public Sorular As New List(Of String)
+    Private cevapci As Windows.Forms.Timer
 
     ''' <summary>
     ''' Answers the next prompts (MsgBox, InputBox) in turn: with a button's text ("Yes", "No",
@@ -134,27 +138,34 @@ Module Ui
     Sub Cevapla(ByVal ParamArray cevaplar() As String)
         Dim kalan As New Queue(Of String)(cevaplar)
         Dim goruldu As New HashSet(Of Form)
+        If cevapci IsNot Nothing Then cevapci.Stop()
         Dim t As New Windows.Forms.Timer With {.Interval = 50}
+        cevapci = t
         Sorular.Clear()
         AddHandler t.Tick, Sub()
-                               Dim fr As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Modal AndAlso Not goruldu.Contains(x))
+                               Dim fr As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) Not x.IsDisposed AndAlso x.Visible AndAlso x.Modal AndAlso Not goruldu.Contains(x))
                                If fr Is Nothing Then Return
                                goruldu.Add(fr)
                                Dim cevap As String = kalan.Dequeue()
                                If kalan.Count = 0 Then t.Stop()
                                Dim metin = fr.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
-                               Sorular.Add(If(metin Is Nothing, fr.Controls.OfType(Of Label).First().Text, metin.GetValue(fr)))
+                               Sorular.Add(If(metin Is Nothing, fr.Text, metin.GetValue(fr)))
                                If cevap.StartsWith("=") Then
                                    fr.Controls.OfType(Of TextBox).First().Text = cevap.Substring(1)
                                    cevap = "OK"
                                End If
-                               fr.Controls.OfType(Of Button).First(Function(b) b.Text = cevap).PerformClick()
+                               Dim dugme As Button = fr.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text = cevap)
+                               If dugme Is Nothing Then Throw New Exception(String.Join("|", fr.Controls.OfType(Of Button).Select(Function(b) b.Text)))
+                               dugme.PerformClick()
                            End Sub
         t.Start()
     End Sub
 
-    Function Adlar(ByVal lv As ListView) As String
-        Return String.Join(",", lv.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+    ''' <summary>The names in a list, in its order; "sirala" sorts them (a local folder lists in
+    ''' the file system's order).</summary>
+    Function Adlar(ByVal lv As ListView, Optional ByVal sirala As Boolean = False) As String
+        Dim metinler = lv.Items.Cast(Of ListViewItem).Select(Function(i) i.Text)
+        Return String.Join(",", If(sirala, metinler.OrderBy(Function(a) a, StringComparer.Ordinal), metinler))
     End Function
 
     Sub Sec(ByVal lv As ListView, ByVal ParamArray adlar() As String)
