@@ -18,7 +18,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub tasiyap()
         'Taşı - Yapıştır ******************************************************
-        'Klasör ve dosya taşıma alımı (F5 -- SendKeys.Send("{F5}")
+        'Klasör ve dosya taşıma alımı (F5 -- lw_KeyDown(lw, New KeyEventArgs(Keys.F5)))
 
         If copy3.Count > 0 Then
             Dim m As Integer = 1
