@@ -4,6 +4,6 @@
 set -e
 cd "$(dirname "$0")"
 bash ftpd.sh
-[ -f src/bin/Debug/net48/FreeFtp.exe ] || dotnet build src/FreeFtp.vbproj
+dotnet build src/FreeFtp.vbproj -nologo -v q
 export PATH="$PWD/stubs:$PATH" MONO_IOMAP=all
 exec mono src/bin/Debug/net48/FreeFtp.exe "$@"
