@@ -17,7 +17,8 @@ Public Class Form2
         Dim i As Integer = rtb.Text.LastIndexOf(searchtext)
         While index <= i
 
-            rtb.Select(rtb.Find(searchtext, index, start, RichTextBoxFinds.WholeWord), searchtext.Length)
+            Dim bulunan As Integer = rtb.Find(searchtext, index, start, RichTextBoxFinds.WholeWord)
+            If bulunan > -1 Then rtb.Select(bulunan, searchtext.Length)
             rtb.SelectionFont = fnt1
             rtb.SelectionLength = searchtext.Length
             rtb.SelectionColor = Color.White

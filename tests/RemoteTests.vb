@@ -258,6 +258,12 @@ Public Class RemoteTests
                     Application.DoEvents()
                 End While
                 Assert.Equal("3", ed.Text1.Text)
+                ' "ab" also stands inside "abc" after its last whole-word match: Find gives -1 there.
+                ed.RichTextBox1.Text = "ab x abc"
+                ed.Button1.PerformClick()
+                ed.RichTextBox1.Select(0, 2)
+                Assert.Equal(Color.White.ToArgb(), ed.RichTextBox1.SelectionColor.ToArgb())
+                Assert.True(ed.RichTextBox1.SelectionFont.Bold)
             End Sub)
     End Sub
 
