@@ -275,8 +275,8 @@ durdu:
         ' Any error skips to the next statement instead of stopping the handler.
         On Error Resume Next
         ' Moves up one level. "C:\a\b\" loses its last character and splits into C:, a, b, which
-        ' rebuilds as "C:\a\".
-        Dim parcala As String() = Strings.Split(Strings.Left(fd.SelectedPath, Len(fd.SelectedPath) - 1), "\")
+        ' rebuilds as "C:\a\". The platform's own separator ("/" under Mono) counts as "\" too.
+        Dim parcala As String() = Strings.Split(Strings.Left(fd.SelectedPath, Len(fd.SelectedPath) - 1).Replace(IO.Path.DirectorySeparatorChar, "\"), "\")
         ' At a drive root such as "C:\" only one part remains, so nothing changes.
         If parcala.Length < 2 Then Exit Sub
 

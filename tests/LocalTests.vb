@@ -27,6 +27,8 @@ Public Class LocalTests
                 Cevapla("OK")
                 Olay(f.PictureBox4, "OnClick", EventArgs.Empty)
                 Assert.Equal("o.txt", Adlar(f.lw))
+                Olay(f.PictureBox1, "OnClick", EventArgs.Empty)
+                Assert.Contains(Path.GetFileName(baska), Adlar(f.lw).Split(","c))
             End Sub)
     End Sub
 
