@@ -18,11 +18,13 @@ Public Class Form2
         While index <= i
 
             Dim bulunan As Integer = rtb.Find(searchtext, index, start, RichTextBoxFinds.WholeWord)
-            If bulunan > -1 Then rtb.Select(bulunan, searchtext.Length)
-            rtb.SelectionFont = fnt1
-            rtb.SelectionLength = searchtext.Length
-            rtb.SelectionColor = Color.White
-            rtb.SelectionBackColor = Color.Black
+            If bulunan > -1 Then
+                rtb.Select(bulunan, searchtext.Length)
+                rtb.SelectionFont = fnt1
+                rtb.SelectionLength = searchtext.Length
+                rtb.SelectionColor = Color.White
+                rtb.SelectionBackColor = Color.Black
+            End If
             index = rtb.Text.IndexOf(searchtext, index) + 1
         End While
     End Sub

@@ -264,6 +264,13 @@ Public Class RemoteTests
                 ed.RichTextBox1.Select(0, 2)
                 Assert.Equal(Color.White.ToArgb(), ed.RichTextBox1.SelectionColor.ToArgb())
                 Assert.True(ed.RichTextBox1.SelectionFont.Bold)
+                ' With no whole-word match nothing at the caret is marked.
+                ed.RichTextBox1.Text = "x abc"
+                ed.RichTextBox1.Select(0, 0)
+                ed.Button1.PerformClick()
+                ed.RichTextBox1.Select(0, 2)
+                Assert.False(ed.RichTextBox1.SelectionFont.Bold)
+                Assert.NotEqual(Color.White.ToArgb(), ed.RichTextBox1.SelectionColor.ToArgb())
             End Sub)
     End Sub
 
