@@ -57,7 +57,7 @@ Partial Public Class Form1
                     Dim fs As New System.IO.FileStream((Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\sf\" & fir.Name), IO.FileMode.Open)
                     Dim sr As New IO.StreamReader(fs)
                     Dim c As Integer
-                    While Not sr.Peek = -1
+                    While Not sr.Peek = -1 And c < 3
                         c = c + 1
 
                         If c = 1 Then
@@ -77,7 +77,7 @@ Partial Public Class Form1
                             Dim ky2 As String
                             ky2 = sr.ReadLine
                             TextBox3.Text = sifre.sifrecoz(ky2, "YOUR_ENCRYPTION_KEY")
-                            gk = TextBox2.Text
+                            gp = TextBox3.Text
                         End If
                     End While
                     sr.Close()

@@ -232,7 +232,7 @@ Partial Public Class Form1
             Dim texts As New StreamReader(fs)
             Dim count As Integer
             Dim m As String
-            While texts.Peek <> -1
+            While texts.Peek <> -1 And count < 3
                 count += 1
                 ' A profile file holds the host, the user name and the password on its first three
                 ' lines, each stored encrypted.

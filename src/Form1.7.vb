@@ -389,7 +389,7 @@ savedosya:
 
                     ' gp is updated before jumping back, so the second pass through the check
                     ' finds it equal and does not loop.
-                    gp = TextBox3.Text
+                    gp = TextBox3.Text.Trim
 
 
                     GoTo savedosya

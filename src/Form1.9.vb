@@ -197,13 +197,14 @@ Partial Public Class Form1
 
     Private Sub ŞifreToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ŞifreToolStripMenuItem.Click
 
-        ' Imported files overwrite same-named files in %appdata%\sf. The reload below runs whether
-        ' or not the dialog was confirmed.
+        ' Imported files overwrite same-named files in %appdata%\sf, which is made if missing. A
+        ' cancelled dialog changes nothing.
         If fd.ShowDialog = Windows.Forms.DialogResult.OK Then
 
             Dim fsource As New System.IO.DirectoryInfo(fd.SelectedPath)
 
             Dim fi As System.IO.FileInfo() = fsource.GetFiles("*.*")
+            System.IO.Directory.CreateDirectory(System.Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\sf\")
 
             For Each file As System.IO.FileInfo In fi
                 System.IO.File.Copy(file.FullName, System.Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\sf\" & file.Name, True)
@@ -212,6 +213,8 @@ Partial Public Class Form1
             ComboBox1.Items.Clear()
 
             ComboBox1.Text = ""
+        Else
+            Exit Sub
         End If
         If IO.Directory.Exists(System.Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\sf\") Then
 
@@ -230,7 +233,7 @@ Partial Public Class Form1
                     oku = New System.IO.StreamReader(dosya)
                     Dim sira As Integer
                     Dim kaydedilen_metin As String
-                    Do While oku.Peek <> -1
+                    Do While oku.Peek <> -1 And sira < 3
                         sira += 1
                         If sira = 1 Then
                             kaydedilen_metin = oku.ReadLine
@@ -245,7 +248,7 @@ Partial Public Class Form1
                         If sira = 3 Then
                             kaydedilen_metin = oku.ReadLine
                             TextBox3.Text = sifre.sifrecoz(kaydedilen_metin, "YOUR_ENCRYPTION_KEY")
-                            gk = TextBox2.Text
+                            gp = TextBox3.Text
                         End If
 
                     Loop

@@ -158,6 +158,9 @@ Public Class LocalTests
                 Dim kayit As String = Path.Combine(disari, "Free Ftp Logins", "127.0.0.1:2121")
                 Assert.True(File.Exists(kayit))
                 f.HesabıSilToolStripMenuItem.PerformClick()
+                ' The import makes the missing sf folder and reads no line after the third.
+                Directory.Delete(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "sf"))
+                File.AppendAllText(kayit, Environment.NewLine)
                 f.fd.SelectedPath = Path.GetDirectoryName(kayit)
                 Cevapla("OK")
                 f.ŞifreToolStripMenuItem.PerformClick()

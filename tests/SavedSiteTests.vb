@@ -10,6 +10,8 @@ Public Class SavedSiteTests
                 Dim satirlar() As String = File.ReadAllLines(kayit)
                 Assert.Equal(3, satirlar.Length)
                 Assert.DoesNotContain("demo", satirlar(1))
+                ' A blank line after the three lines is not read.
+                File.AppendAllText(kayit, Environment.NewLine)
                 f = Basla(YerelKlasor())
                 Assert.Equal("127.0.0.1:2121", f.ComboBox1.Text)
                 Assert.Equal("demo", f.TextBox2.Text)
@@ -19,6 +21,10 @@ Public Class SavedSiteTests
                 f.ComboBox1.SelectedIndex = f.ComboBox1.Items.IndexOf("127.0.0.1:2121")
                 Assert.Equal("demo", f.TextBox2.Text)
                 Assert.Equal("demo", f.TextBox3.Text)
+                ' A changed password with a leading space is saved once.
+                f.TextBox3.Text = " demo2"
+                Olay(f.PictureBox3, "OnClick", EventArgs.Empty)
+                Assert.Equal(" demo2", f.sifre.sifrecoz(File.ReadAllLines(kayit)(2), "YOUR_ENCRYPTION_KEY"))
             End Sub)
     End Sub
 
