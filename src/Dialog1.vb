@@ -12,7 +12,11 @@ Public Class Dialog1
             tutucu.Credentials = New NetworkCredential(Form1.TextBox2.Text, Form1.TextBox3.Text)
             tutucu.Method = WebRequestMethods.Ftp.Rename
             tutucu.RenameTo = TextBox1.Text
-            tutucu.GetResponse().Close()
+            Try
+                tutucu.GetResponse().Close()
+            Catch ex As WebException
+                Form1.TextBox1.AppendText(ex.Message & Environment.NewLine)
+            End Try
             Form1.ListRemoteDirectory2(".")
         End If
         Me.Close()

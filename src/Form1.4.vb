@@ -196,6 +196,8 @@ Partial Public Class Form1
 
         lvwRemote.Items.Clear()
         RemoteDir = client.ListDirectory(directory)
+        ' A failed listing is logged and leaves the list empty.
+        If Err.Number <> 0 Then TextBox4.AppendText(Err.Description & Environment.NewLine) : Exit Sub
         LastDirectory = directory
 
         ' Two passes put directories before files. "." is dropped and ".." kept so the list offers
@@ -303,6 +305,8 @@ atla:
 
         lvwRemote.Items.Clear()
         RemoteDir = client.ListDirectory(directory)
+        ' A failed listing is logged and leaves the list empty.
+        If Err.Number <> 0 Then TextBox4.AppendText(Err.Description & Environment.NewLine) : Exit Sub
         LastDirectory = directory
 
         For Each File As FtpFileInfo In RemoteDir
@@ -395,7 +399,12 @@ atla:
             tutucu.Method = "RENAME"
             tutucu.RenameTo = e.Label
 
-            Dim webr As FtpWebResponse = DirectCast(tutucu.GetResponse(), FtpWebResponse)
+            Try
+                Dim webr As FtpWebResponse = DirectCast(tutucu.GetResponse(), FtpWebResponse)
+                webr.Close()
+            Catch ex As WebException
+                TextBox1.AppendText(ex.Message & Environment.NewLine)
+            End Try
 
             ListRemoteDirectory2(".")
         End If
@@ -494,8 +503,8 @@ tekrar:
                         Dim response As FtpWebResponse = DirectCast(ex.Response, FtpWebResponse)
                         ' A 550 reply to MKD is taken as "folder exists". Yes deletes the folder
                         ' with klasorsil and retries MKD; No skips this folder. Other failures
-                        ' fall through and the upload goes on.
-                        If FtpStatusCode.ActionNotTakenFileUnavailable = response.StatusCode Then
+                        ' are logged and the folder is skipped.
+                        If response IsNot Nothing AndAlso FtpStatusCode.ActionNotTakenFileUnavailable = response.StatusCode Then
                             response.Close()
                             Dim sonuc As Integer = MsgBox(gelendizin.Name & " already  exist. Do you want to overwrite it?", MsgBoxStyle.YesNo)
 
@@ -508,6 +517,8 @@ tekrar:
                                 GoTo goster
                             End If
                         End If
+                        TextBox1.AppendText(ex.Message & Environment.NewLine)
+                        GoTo goster
                     End Try
 
 
@@ -563,6 +574,9 @@ goster:
 
                             Dim total As Long = (HDD.Length / 1024)
                             Dim fst As Long = fs / 1024
+                            ' CheckIfFtpFileExists2 left the remote size in fs, which is the drop
+                            ' flag again from here on.
+                            fs = -1
                             Dim donus As Double = Double.Parse(total)
 
                             total = donus.ToString
@@ -662,8 +676,8 @@ son:
             Case 13
                 If lvwRemote.SelectedItems.Count > 0 Then
                     Dim selected As ListViewItem = lvwRemote.SelectedItems(0)
-                    ' Enter opens anything not showing image 1, the generic file icon.
-                    If Not (selected.ImageIndex = 1) Then
+                    ' Enter opens folders, which show image 0.
+                    If selected.ImageIndex = Images.FOLDER Then
                         ListRemoteDirectory(selected.Text)
 
                     End If

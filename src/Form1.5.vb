@@ -351,7 +351,7 @@ try_again:
 
                     Catch ex As WebException
                         Dim response As FtpWebResponse = ex.Response
-                        If FtpStatusCode.ActionNotTakenFileUnavailable = response.StatusCode Then
+                        If response IsNot Nothing AndAlso FtpStatusCode.ActionNotTakenFileUnavailable = response.StatusCode Then
                             response.Close()
                             Dim abc As Integer
 
@@ -366,6 +366,9 @@ try_again:
                             End If
 
                         End If
+                        ' Any other failure is logged and the folder is skipped.
+                        TextBox1.AppendText(ex.Message + Environment.NewLine)
+                        GoTo ilerle
 
                     End Try
 
@@ -562,6 +565,7 @@ durdu:
 
             For Each sdf In s
                 If iptal = True Then
+                    client.CurrentDirectory = tut
                     Exit Sub
                 End If
                 Dim dosyaismi As FileInfo = New FileInfo(liste(g) & "\" & sdf.Name)

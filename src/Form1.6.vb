@@ -29,8 +29,13 @@ Partial Public Class Form1
         ftpreq1.Method = WebRequestMethods.Ftp.MakeDirectory
         Dim myftpresp As FtpWebResponse
         ' GetResponse is what actually sends the request; a failed FTP command raises a
-        ' WebException here.
-        myftpresp = ftpreq1.GetResponse() 'Bağlantı sağlanıyor
+        ' WebException here, and its message goes to the log.
+        Try
+            myftpresp = ftpreq1.GetResponse() 'Bağlantı sağlanıyor
+            myftpresp.Close()
+        Catch ex As WebException
+            TextBox1.AppendText(ex.Message & Environment.NewLine)
+        End Try
         LS("")
         ListRemoteDirectory("/" & yol2)
 
@@ -48,6 +53,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub YenidenAdlandırToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles YenidenAdlandırToolStripMenuItem.Click
+        If lvwRemote.SelectedItems.Count = 0 Then Exit Sub
         Dim isimx As String = lvwRemote.SelectedItems(0).Text
         Dialog1.Show()
         Dialog1.TextBox1.Text = isimx

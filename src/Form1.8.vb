@@ -9,6 +9,7 @@ Partial Public Class Form1
 
 
     Private Sub ÖzelliklerToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ÖzelliklerToolStripMenuItem.Click
+        If lvwRemote.SelectedItems.Count = 0 Then Exit Sub
         chmlist.Clear()
         Dim bsize As Long
         Dim ftpd As String

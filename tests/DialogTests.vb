@@ -4,6 +4,7 @@ Public Class DialogTests
     Sub RemoteRename_ThroughDialog1()
         Run(Sub()
                 Dim f As Form1 = Baglan("old.txt")
+                f.YenidenAdlandırToolStripMenuItem.PerformClick()
                 Sec(f.lvwRemote, "old.txt")
                 f.YenidenAdlandırToolStripMenuItem.PerformClick()
                 Assert.Equal("old.txt", My.Forms.Dialog1.TextBox1.Text)
@@ -15,6 +16,13 @@ Public Class DialogTests
                 My.Forms.Dialog1.OK_Button.PerformClick()
                 Assert.True(File.Exists(Path.Combine(FtpRoot, "new.txt")))
                 Assert.Equal("..,new.txt", Adlar(f.lvwRemote))
+                ' A rename that the server refuses is reported in the log.
+                Sec(f.lvwRemote, "new.txt")
+                f.YenidenAdlandırToolStripMenuItem.PerformClick()
+                My.Forms.Dialog1.TextBox1.Text = "no/such.txt"
+                My.Forms.Dialog1.OK_Button.PerformClick()
+                Assert.Contains("451", f.TextBox1.Text)
+                Assert.True(File.Exists(Path.Combine(FtpRoot, "new.txt")))
             End Sub)
     End Sub
 
@@ -22,6 +30,7 @@ Public Class DialogTests
     Sub RemoteProperties_OfFileAndFolder()
         Run(Sub()
                 Dim f As Form1 = Baglan("dir/", "f.txt")
+                f.ÖzelliklerToolStripMenuItem.PerformClick()
                 Sec(f.lvwRemote, "f.txt")
                 f.ÖzelliklerToolStripMenuItem.PerformClick()
                 Dim d As Dialog2 = My.Forms.Dialog2

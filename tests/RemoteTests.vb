@@ -28,6 +28,13 @@ Public Class RemoteTests
                 Yap(FtpRoot, "a/z.txt")
                 Tus(f.lvwRemote, Keys.F5)
                 Assert.Equal("..,b,y.txt,z.txt", Adlar(f.lvwRemote))
+                ' A folder that can't be listed shows no entries and the server's answer.
+                Process.Start("chmod", "000 " & Path.Combine(FtpRoot, "a/b")).WaitForExit()
+                Sec(f.lvwRemote, "b")
+                Olay(f.lvwRemote, "OnDoubleClick", EventArgs.Empty)
+                Assert.Equal("", Adlar(f.lvwRemote))
+                Assert.Contains("550", f.TextBox4.Text)
+                Process.Start("chmod", "755 " & Path.Combine(FtpRoot, "a/b")).WaitForExit()
             End Sub)
     End Sub
 
@@ -53,6 +60,14 @@ Public Class RemoteTests
                 Assert.StartsWith("d aldread exist. Do you want to overwrite", Sorular.Single())
                 Assert.True(File.Exists(Path.Combine(FtpRoot, "d/g.txt")))
                 Assert.False(File.Exists(Path.Combine(FtpRoot, "d/h.txt")))
+                ' A folder that the server refuses to make is reported and skipped.
+                Yap(f.fd.SelectedPath, "up2/f.txt")
+                Tus(f.lw, Keys.F5)
+                Sec(f.lw, "up2")
+                f.TextBox3.Text = "wrong"
+                f.Button4.PerformClick()
+                Assert.Contains("530", f.TextBox1.Text)
+                Assert.False(Directory.Exists(Path.Combine(FtpRoot, "up2")))
             End Sub)
     End Sub
 
@@ -75,6 +90,21 @@ Public Class RemoteTests
                 Sec(f.lvwRemote, "r.txt")
                 Olay(f.lw, "OnDragDrop", New DragEventArgs(New DataObject("ulas"), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
                 Assert.Equal("text of r.txt", File.ReadAllText(Path.Combine(f.fd.SelectedPath, "r.txt")))
+                ' Dropping a file that is there already asks once and sends nothing from lw.
+                Yap(disari, "r.txt", "dd2/c.txt")
+                Yap(f.fd.SelectedPath, "lw2.txt")
+                Tus(f.lw, Keys.F5)
+                Sec(f.lw, "lw2.txt")
+                f.CheckBox1.Checked = True
+                Cevapla("Yes")
+                Olay(f.lvwRemote, "OnDragDrop", New DragEventArgs(New DataObject(DataFormats.FileDrop, {Path.Combine(disari, "r.txt")}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
+                Assert.Equal("Do you want to replace r.txt(1 KB) with r.txt(1 KB) ?", Sorular.Single())
+                Assert.False(File.Exists(Path.Combine(FtpRoot, "lw2.txt")))
+                ' A folder that the server refuses to make is reported and skipped.
+                f.TextBox3.Text = "wrong"
+                Olay(f.lvwRemote, "OnDragDrop", New DragEventArgs(New DataObject(DataFormats.FileDrop, {Path.Combine(disari, "dd2")}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
+                Assert.Contains("530", f.TextBox1.Text)
+                Assert.False(Directory.Exists(Path.Combine(FtpRoot, "dd2")))
             End Sub)
     End Sub
 
@@ -119,6 +149,9 @@ Public Class RemoteTests
                 Cevapla("=kok")
                 f.KlasörOluşturToolStripMenuItem.PerformClick()
                 Assert.Equal("..,a,kok", Adlar(f.lvwRemote))
+                Cevapla("=kok")
+                f.KlasörOluşturToolStripMenuItem.PerformClick()
+                Assert.Contains("550", f.TextBox1.Text)
                 Sec(f.lvwRemote, "a")
                 Olay(f.lvwRemote, "OnDoubleClick", EventArgs.Empty)
                 Cevapla("=yeni")
@@ -141,6 +174,10 @@ Public Class RemoteTests
                 Assert.True(File.Exists(Path.Combine(FtpRoot, "n.txt")))
                 Olay(f.lvwRemote, "OnAfterLabelEdit", New LabelEditEventArgs(i, "m.txt"))
                 Assert.True(File.Exists(Path.Combine(FtpRoot, "m.txt")))
+                Assert.Equal("..,m.txt", Adlar(f.lvwRemote))
+                Sec(f.lvwRemote, "m.txt")
+                Olay(f.lvwRemote, "OnAfterLabelEdit", New LabelEditEventArgs(f.lvwRemote.SelectedItems(0).Index, "no/such.txt"))
+                Assert.Contains("451", f.TextBox1.Text)
                 Assert.Equal("..,m.txt", Adlar(f.lvwRemote))
             End Sub)
     End Sub
