@@ -166,7 +166,7 @@ Partial Public Class Form1
         lbstatus.Text = fd.SelectedPath
 
         Dim DosyaYolu2 As String = LCase(IO.Path.GetFileName(System.Windows.Forms.Application.ExecutablePath))
-        My.Computer.Registry.CurrentUser.CreateSubKey("SOFTWARE\Microsoft\Internet Explorer\Main\FeatureControl\FEATURE_BROWSER_EMULATION")
+        My.Computer.Registry.CurrentUser.CreateSubKey("SOFTWARE\Microsoft\Internet Explorer\Main\FeatureControl\FEATURE_BROWSER_EMULATION").Close()
         Dim reg As RegistryKey = Registry.CurrentUser.OpenSubKey("SOFTWARE\Microsoft\Internet Explorer\Main\FeatureControl\FEATURE_BROWSER_EMULATION", True)
 
 
@@ -179,6 +179,7 @@ Partial Public Class Form1
             k.Close()
 
         End If
+        reg.Close()
 
         WebBrowser1.Navigate("http://software-news.example")
 

@@ -600,6 +600,7 @@ durdu:
         Try
             Dim Response As FtpWebResponse = DirectCast(Request.GetResponse, FtpWebResponse)
             fs = Response.ContentLength
+            Response.Close()
         Catch ex As WebException
             Dim Response As FtpWebResponse = DirectCast(ex.Response, FtpWebResponse)
 
@@ -622,6 +623,7 @@ durdu:
         Try
             Dim Response As FtpWebResponse = DirectCast(Request.GetResponse, FtpWebResponse)
             fs = Response.ContentLength
+            Response.Close()
         Catch ex As WebException
             Dim Response As FtpWebResponse = DirectCast(ex.Response, FtpWebResponse)
 
@@ -651,7 +653,7 @@ durdu:
 
         Try
             Dim Response As FtpWebResponse = DirectCast(Request.GetResponse, FtpWebResponse)
-
+            Response.Close()
         Catch ex As WebException
             Dim Response As FtpWebResponse = DirectCast(ex.Response, FtpWebResponse)
 

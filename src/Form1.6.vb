@@ -99,6 +99,7 @@ Partial Public Class Form1
                 ftpreq1.Method = WebRequestMethods.Ftp.DeleteFile
                 Dim myftpresp As FtpWebResponse
                 myftpresp = ftpreq1.GetResponse() 'Bağlantı sağlanıyor
+                myftpresp.Close()
                 TextBox1.AppendText(item.text & Environment.NewLine)
             End If
 
@@ -354,6 +355,7 @@ Partial Public Class Form1
                 ftpreq1.Method = WebRequestMethods.Ftp.DeleteFile
                 Dim myftpresp As FtpWebResponse
                 myftpresp = ftpreq1.GetResponse() 'Bağlantı sağlanıyor
+                myftpresp.Close()
                 TextBox1.AppendText(remoteFile.FileName & Environment.NewLine)
             End If
 
@@ -407,6 +409,7 @@ Partial Public Class Form1
                             ftpreq1.Method = WebRequestMethods.Ftp.DeleteFile
                             Dim myftpresp As FtpWebResponse
                             myftpresp = ftpreq1.GetResponse()
+                            myftpresp.Close()
                             TextBox1.AppendText(remoteFile1.FileName & Environment.NewLine)
                         End If
 
