@@ -127,12 +127,10 @@ Partial Public Class Form1
             Dim tut(2) As String
 
             tut(0) = DirFile.Name
-            ' VB's / divides in floating point, and assigning the result to Long rounds to even.
-            ' Then 1 is taken off, and 0 or -1 become 1. Example: 3072 bytes gives 3 and shows 2,
-            ' 1536 gives 2 and shows 1, 500 gives 0 and shows 1.
+            ' VB's / divides in floating point, and assigning the result to Long rounds to even;
+            ' 0 becomes 1. Example: 3072 bytes shows 3, 1536 shows 2, 500 gives 0 and shows 1.
             Dim rnd As Long = DirFile.Length / 1024
 
-            rnd = rnd - 1
             If rnd = 0 Then
                 rnd = 1
             End If
@@ -143,9 +141,8 @@ Partial Public Class Form1
             End If
 
             ' "0,0" pads single digits ("02") and groups thousands ("1,234"). Double.Parse reads
-            ' that text back with the current culture, so the locale decides how the group
-            ' separator is read.
-            tut(1) = Double.Parse(rnd.ToString("0,0", System.Globalization.CultureInfo.InvariantCulture).ToString)
+            ' that text back with the same invariant culture, so "1,234" is 1234 in any locale.
+            tut(1) = Double.Parse(rnd.ToString("0,0", System.Globalization.CultureInfo.InvariantCulture).ToString, System.Globalization.CultureInfo.InvariantCulture)
 
             currentSize = ImageSize.Small
             ' A known extension icon from simge wins. Otherwise the shell's associated icon for
@@ -240,11 +237,10 @@ Partial Public Class Form1
 
                 End If
 
-                ' Same size rule as the local list: a File.Size of 5120 gives 5 and shows 4, and
-                ' anything under 1536 bytes shows 1.
+                ' Same size rule as the local list: a File.Size of 5120 shows 5, and anything under
+                ' 1536 bytes shows 1.
                 Dim rnd As Long = File.Size / 1024
 
-                rnd = rnd - 1
                 If rnd = 0 Then
                     rnd = 1
                 End If
@@ -255,7 +251,7 @@ Partial Public Class Form1
                 End If
 
 
-                SubItems(1) = Double.Parse(rnd.ToString("0,0", System.Globalization.CultureInfo.InvariantCulture).ToString)
+                SubItems(1) = Double.Parse(rnd.ToString("0,0", System.Globalization.CultureInfo.InvariantCulture).ToString, System.Globalization.CultureInfo.InvariantCulture)
                 If simge(ext) Is Nothing Then
                     ' Image 1 marks files with no extension icon, and the Enter handler relies on
                     ' that index.
@@ -348,7 +344,6 @@ atla:
                 ' Same size rule as ListRemoteDirectory.
                 Dim rnd As Long = File.Size / 1024
 
-                rnd = rnd - 1
                 If rnd = 0 Then
                     rnd = 1
                 End If
@@ -358,7 +353,7 @@ atla:
                     rnd = 1
                 End If
 
-                SubItems(1) = Double.Parse(rnd.ToString("0,0", System.Globalization.CultureInfo.InvariantCulture).ToString)
+                SubItems(1) = Double.Parse(rnd.ToString("0,0", System.Globalization.CultureInfo.InvariantCulture).ToString, System.Globalization.CultureInfo.InvariantCulture)
 
                 If simge(ext) Is Nothing Then
                     lvwRemote.Items.Add(New ListViewItem(SubItems, 1))
@@ -581,7 +576,7 @@ goster:
                             Dim donus As Double = Double.Parse(total)
 
                             total = donus.ToString
-                            fst = fst.ToString("0,0", System.Globalization.CultureInfo.InvariantCulture)
+                            fst = Long.Parse(fst.ToString("0,0", System.Globalization.CultureInfo.InvariantCulture), System.Globalization.NumberStyles.AllowThousands, System.Globalization.CultureInfo.InvariantCulture)
                             If fst = 0 Then
                                 fst = 1
                             End If

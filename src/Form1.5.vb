@@ -164,7 +164,6 @@ Partial Public Class Form1
 
                     ' dosya boyutu / KB
                     klasor_length = dosya.Length / 1024
-                    klasor_length = klasor_length - 1
                     If klasor_length = 0 Then
                         klasor_length = 1
                     End If
@@ -173,8 +172,8 @@ Partial Public Class Form1
                     End If
 
                     ' "0,0" formats 1234 as "1,234". Double.Parse then reads that string with the
-                    ' current culture. Values below 10 format as "04" and parse as 4.
-                    ListeAdi(1) = Double.Parse(klasor_length.ToString("0,0", System.Globalization.CultureInfo.InvariantCulture).ToString())
+                    ' invariant culture. Values below 10 format as "04" and parse as 4.
+                    ListeAdi(1) = Double.Parse(klasor_length.ToString("0,0", System.Globalization.CultureInfo.InvariantCulture).ToString(), System.Globalization.CultureInfo.InvariantCulture)
                     currentSize = ImageSize.Small
 
                     ' The associated icon is used only when simge returns Nothing for the
@@ -256,7 +255,6 @@ Partial Public Class Form1
 
                     ' dosya boyutu / KB
                     klasor_length = dosya.Length / 1024
-                    klasor_length = klasor_length - 1
                     If klasor_length = 0 Then
                         klasor_length = 1
                     End If
@@ -264,7 +262,7 @@ Partial Public Class Form1
                         klasor_length = 1
                     End If
 
-                    ListeAdi(1) = Double.Parse(klasor_length.ToString("0,0", System.Globalization.CultureInfo.InvariantCulture).ToString())
+                    ListeAdi(1) = Double.Parse(klasor_length.ToString("0,0", System.Globalization.CultureInfo.InvariantCulture).ToString(), System.Globalization.CultureInfo.InvariantCulture)
                     currentSize = ImageSize.Small
 
                     If simge(dosya.Extension) Is Nothing Then
@@ -452,7 +450,7 @@ ilerle:
                             Dim boyut2 As Long = fs / 1024
 
                             boyut1 = Double.Parse(boyut1).ToString
-                            boyut2 = boyut2.ToString("0,0", System.Globalization.CultureInfo.InvariantCulture)
+                            boyut2 = Long.Parse(boyut2.ToString("0,0", System.Globalization.CultureInfo.InvariantCulture), System.Globalization.NumberStyles.AllowThousands, System.Globalization.CultureInfo.InvariantCulture)
                             ' Zero sizes are shown as 1 KB, so the prompt never reads "0 KB".
                             If boyut2 = 0 Then
                                 boyut2 = 1

@@ -308,17 +308,15 @@ durdu:
             Dim lvs(2) As String
             lvs(0) = f.Name
             Dim bytes As Long = f.Length
-            ' Worked sizes: 3000 bytes gives 3 and then 2; 1500 bytes gives 1 and then 0, shown as
-            ' 1; 0 bytes gives -1, shown as 1.
+            ' Worked sizes: 3000 bytes gives 3; 1500 bytes gives 1; 0 bytes gives 0, shown as 1.
             Dim kilobytes As Long = CLng(bytes / 1024)
-            kilobytes = kilobytes - 1
             If kilobytes = 0 Then
                 kilobytes = 1
             End If
             If kilobytes = -1 Then
                 kilobytes = 1
             End If
-            lvs(1) = CStr(Double.Parse(kilobytes.ToString("0,0", System.Globalization.CultureInfo.InvariantCulture).ToString))
+            lvs(1) = CStr(Double.Parse(kilobytes.ToString("0,0", System.Globalization.CultureInfo.InvariantCulture).ToString, System.Globalization.CultureInfo.InvariantCulture))
             currentSize = ImageSize.Small
             If Not simge(f.Extension) Is Nothing Then
 
@@ -485,7 +483,6 @@ savedosya:
             lvs(0) = f.Name
             Dim bytes As Long = f.Length
             Dim kilobytes As Long = CLng(bytes / 1024)
-            kilobytes = kilobytes - 1
             If kilobytes = 0 Then
                 kilobytes = 1
             End If
@@ -493,7 +490,7 @@ savedosya:
                 kilobytes = 1
 
             End If
-            lvs(1) = CStr(Double.Parse(kilobytes.ToString("0,0", System.Globalization.CultureInfo.InvariantCulture).ToString))
+            lvs(1) = CStr(Double.Parse(kilobytes.ToString("0,0", System.Globalization.CultureInfo.InvariantCulture).ToString, System.Globalization.CultureInfo.InvariantCulture))
             currentSize = ImageSize.Small
             If Not simge(f.Extension) Is Nothing Then
 

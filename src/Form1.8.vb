@@ -14,7 +14,7 @@ Partial Public Class Form1
         Dim bsize As Long
         Dim ftpd As String
         Dim per As String
-        Dim uzunluk As Integer
+        Dim uzunluk As Long
         ftpd = client.CurrentDirectory
         Dim yol As String = client.CurrentDirectory
         Dim tp As String
@@ -66,11 +66,10 @@ Partial Public Class Form1
 
             Dialog2.TextBox3.Text = ftpd
 
-            ' Assigning the quotient to a Long rounds it, then 1 is subtracted and a result of 0
-            ' or -1 is raised to 1. For example, 5000 bytes gives 4.88, which becomes 5 and then 4
-            ' KB, while 300 bytes gives 0, then -1, and shows as 1 KB.
+            ' Assigning the quotient to a Long rounds it, and a result of 0 is raised to 1. For
+            ' example, 5000 bytes gives 4.88, which becomes 5 KB, while 300 bytes gives 0 and shows
+            ' as 1 KB.
             bsize = uzunluk / 1024
-            bsize = bsize - 1
             If bsize = 0 Then
                 bsize = 1
 
@@ -78,7 +77,7 @@ Partial Public Class Form1
             If bsize = -1 Then
                 bsize = 1
             End If
-            Dialog2.TextBox5.Text = Double.Parse(bsize.ToString("0,0", System.Globalization.CultureInfo.InvariantCulture).ToString) & " KB (" & uzunluk.ToString("0,0", System.Globalization.CultureInfo.InvariantCulture).ToString & " bayt)"
+            Dialog2.TextBox5.Text = Double.Parse(bsize.ToString("0,0", System.Globalization.CultureInfo.InvariantCulture).ToString, System.Globalization.CultureInfo.InvariantCulture) & " KB (" & uzunluk.ToString("0,0", System.Globalization.CultureInfo.InvariantCulture).ToString & " bayt)"
             Dialog2.TextBox6.Text = ""
 
             Dialog2.TextBox7.Text = chmb(per)
@@ -229,7 +228,6 @@ Partial Public Class Form1
                         Dialog2.TextBox3.Text = ftpd
 
                         bsize = fi.Size / 1024
-                        bsize = bsize - 1
                         If bsize = 0 Then
                             bsize = 1
 
@@ -237,7 +235,7 @@ Partial Public Class Form1
                         If bsize = -1 Then
                             bsize = 1
                         End If
-                        Dialog2.TextBox5.Text = Double.Parse(bsize.ToString("0,0", System.Globalization.CultureInfo.InvariantCulture).ToString) & " KB (" & fi.Size.ToString("0,0", System.Globalization.CultureInfo.InvariantCulture).ToString & " bayt)"
+                        Dialog2.TextBox5.Text = Double.Parse(bsize.ToString("0,0", System.Globalization.CultureInfo.InvariantCulture).ToString, System.Globalization.CultureInfo.InvariantCulture) & " KB (" & fi.Size.ToString("0,0", System.Globalization.CultureInfo.InvariantCulture).ToString & " bayt)"
 
                         Dialog2.TextBox6.Text = fi.FileDateTime
                         Dialog2.TextBox7.Text = sayacfa
@@ -359,7 +357,7 @@ Partial Public Class Form1
 
             Dialog4.TextBox4.Text = fd.SelectedPath & lw.SelectedItems(0).Text
 
-            Dialog4.TextBox3.Text = Double.Parse(CLng(qsize / 1024).ToString("0,0", System.Globalization.CultureInfo.InvariantCulture).ToString) & " KB (" & qsize.ToString("0,0", System.Globalization.CultureInfo.InvariantCulture).ToString & " bayt)"
+            Dialog4.TextBox3.Text = Double.Parse(CLng(qsize / 1024).ToString("0,0", System.Globalization.CultureInfo.InvariantCulture).ToString, System.Globalization.CultureInfo.InvariantCulture) & " KB (" & qsize.ToString("0,0", System.Globalization.CultureInfo.InvariantCulture).ToString & " bayt)"
 
             Dialog4.TextBox5.Text = dinfo.LastWriteTime
 
@@ -385,7 +383,7 @@ Partial Public Class Form1
 
             Dialog4.TextBox4.Text = fd.SelectedPath & lw.SelectedItems(0).Text
 
-            Dialog4.TextBox3.Text = Double.Parse(CLng(file.Length / 1024).ToString("0,0", System.Globalization.CultureInfo.InvariantCulture).ToString) & " KB (" & file.Length.ToString("0,0", System.Globalization.CultureInfo.InvariantCulture).ToString & " bayt)"
+            Dialog4.TextBox3.Text = Double.Parse(CLng(file.Length / 1024).ToString("0,0", System.Globalization.CultureInfo.InvariantCulture).ToString, System.Globalization.CultureInfo.InvariantCulture) & " KB (" & file.Length.ToString("0,0", System.Globalization.CultureInfo.InvariantCulture).ToString & " bayt)"
 
             Dialog4.TextBox5.Text = file.LastWriteTime
 

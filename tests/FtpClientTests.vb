@@ -8,7 +8,7 @@ Public Class FtpClientTests
                 Olay(f.PictureBox3, "OnClick", EventArgs.Empty)
                 Assert.Equal("..,aa,zz,b.txt,big.bin", Adlar(f.lvwRemote))
                 Assert.Equal(0, f.lvwRemote.Items(0).ImageIndex)
-                Assert.Equal("4", f.lvwRemote.Items(4).SubItems(1).Text)
+                Assert.Equal("5", f.lvwRemote.Items(4).SubItems(1).Text)
                 Assert.Contains("Listing /", f.TextBox4.Text)
                 Assert.Equal("/", f.ComboBox2.Text)
             End Sub)
