@@ -165,6 +165,8 @@ Partial Public Class Form1
             Exit Sub
 
         End If
+        ' A folder chosen in a dialog has no trailing backslash, and the file names are appended.
+        If Not Microsoft.VisualBasic.Right(fd.SelectedPath, 1) = "\" Then fd.SelectedPath = fd.SelectedPath & "\"
         For t As Integer = 0 To lvwRemote.SelectedItems.Count - 1
             Dim myListViewItem As ListViewItem = lvwRemote.SelectedItems(t)
             If myListViewItem.ImageIndex = Images.FOLDER Then

@@ -449,8 +449,9 @@ savedosya:
         Dim username As String = TextBox2.Text
         Dim pss As String = TextBox3.Text
 
-        ' Explorer is given the user name and password inside the FTP URL.
-        Dim url As String = "ftp://" & username & ":" & pss & "@" & dns
+        ' Explorer is given the user name and password inside the FTP URL, escaped so that "@",
+        ' ":" or "/" in them does not change the host.
+        Dim url As String = "ftp://" & Uri.EscapeDataString(username) & ":" & Uri.EscapeDataString(pss) & "@" & dns
         Process.Start("explorer.exe", url)
 
     End Sub

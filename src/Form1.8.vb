@@ -331,6 +331,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub ÖzelliklerToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles ÖzelliklerToolStripMenuItem1.Click
+        If lw.SelectedItems.Count = 0 Then Exit Sub
         ' Closing the default instance first means the Dialog4 references below work on a freshly
         ' created form.
         Dialog4.Close()
@@ -421,7 +422,7 @@ Partial Public Class Form1
     Private Sub SilToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles SilToolStripMenuItem1.Click
 
 
-        If lw.SelectedItems.Count < 0 Then Exit Sub
+        If lw.SelectedItems.Count < 1 Then Exit Sub
         Dim sonuc As Integer
         ' A value of 7 is MsgBoxResult.No. Answering No skips every item, but the refresh below is
         ' still sent.
@@ -459,7 +460,8 @@ Partial Public Class Form1
     ''' latest selection is pasted.
     ''' </summary>
     Private Sub KopyalaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles KopyalaToolStripMenuItem.Click
-
+        ' A Move before this Copy no longer counts.
+        tasi = False
         If lw.SelectedItems.Count < 0 Then Exit Sub
 
 
@@ -531,8 +533,8 @@ Partial Public Class Form1
 
             Next
         End If
-        ' With no files queued, this returns before the refresh and before Paste is disabled.
-        If copy.Count < 1 Then Exit Sub
+        ' With no files queued, the file loop is skipped.
+        If copy.Count < 1 Then GoTo yenile
 
         For I As Integer = 1 To copy.Count
 
@@ -553,7 +555,7 @@ Partial Public Class Form1
             End If
 
         Next
-
+yenile:
         lw_KeyDown(lw, New KeyEventArgs(Keys.F5))
         YapıştırToolStripMenuItem.Enabled = False
     End Sub

@@ -40,9 +40,9 @@ Partial Public Class Form1
         '############################################################################################################
 
         If copy.Count < 1 Then
-            ' When no files are queued, the method returns here, so the F5 refresh and disabling
-            ' the paste item below are both skipped.
-            Exit Sub
+            ' When no files are queued, the file loop is skipped; the list is still refreshed and
+            ' the paste item turned off.
+            GoTo yenile
         End If
 
         Dim n As Integer = 1
@@ -57,6 +57,7 @@ Partial Public Class Form1
                 copy(n).MoveTo(fd.SelectedPath & copy2(n))
             End If
         Next
+yenile:
         ' The list is rebuilt through lw_KeyDown's F5 branch.
         lw_KeyDown(lw, New KeyEventArgs(Keys.F5))
         YapıştırToolStripMenuItem.Enabled = False
@@ -81,6 +82,7 @@ Partial Public Class Form1
         If lw.SelectedItems(0).ImageIndex = 0 Then
             Dim newname2 As String
             newname2 = InputBox("New Name", "Rename", fi.Name)
+            If newname2 = "" Then Exit Sub
             ' RenameDirectory and RenameFile take a bare name, not a path, so the item stays in
             ' the same folder.
             My.Computer.FileSystem.RenameDirectory(fd.SelectedPath & lw.SelectedItems(0).Text, newname2)
@@ -88,6 +90,7 @@ Partial Public Class Form1
 
         Else
             newname = InputBox("New Name", "Rename", fi.Name)
+            If newname = "" Then Exit Sub
             My.Computer.FileSystem.RenameFile(fd.SelectedPath & lw.SelectedItems(0).Text, newname)
             lw_KeyDown(lw, New KeyEventArgs(Keys.F5))
         End If

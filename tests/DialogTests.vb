@@ -52,6 +52,7 @@ Public Class DialogTests
                 Dim yerel As String = YerelKlasor()
                 File.WriteAllBytes(Path.Combine(yerel, "a.txt"), New Byte(2999) {})
                 Dim f As Form1 = Basla(yerel)
+                f.ÖzelliklerToolStripMenuItem1.PerformClick()
                 Sec(f.lw, "a.txt")
                 f.ÖzelliklerToolStripMenuItem1.PerformClick()
                 Dim d As Dialog4 = My.Forms.Dialog4

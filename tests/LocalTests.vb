@@ -85,6 +85,10 @@ Public Class LocalTests
                 f.YenidenAdlandırToolStripMenuItem1.PerformClick()
                 Assert.True(Directory.Exists(Path.Combine(yerel, "e")))
                 Assert.Equal("e", f.lw.Items(0).Text)
+                Sec(f.lw, "b.txt")
+                Cevapla("Cancel")
+                f.YenidenAdlandırToolStripMenuItem1.PerformClick()
+                Assert.True(File.Exists(Path.Combine(yerel, "b.txt")))
             End Sub)
     End Sub
 
@@ -117,6 +121,21 @@ Public Class LocalTests
                 f.YapıştırToolStripMenuItem.PerformClick()
                 Assert.Equal("text of m.txt", File.ReadAllText(Path.Combine(hedef, "m.txt")))
                 Assert.False(File.Exists(Path.Combine(yerel, "m.txt")))
+                ' Copy after Move copies; a move of folders alone turns Paste off.
+                Sec(f.lw, "m.txt")
+                f.TaşıToolStripMenuItem.PerformClick()
+                f.KopyalaToolStripMenuItem.PerformClick()
+                Olay(f.PictureBox1, "OnClick", EventArgs.Empty)
+                f.YapıştırToolStripMenuItem.PerformClick()
+                Assert.True(File.Exists(Path.Combine(hedef, "m.txt")))
+                Sec(f.lw, "dd")
+                f.TaşıToolStripMenuItem.PerformClick()
+                Sec(f.lw, "hedef")
+                Olay(f.lw, "OnDoubleClick", EventArgs.Empty)
+                Cevapla("Yes")
+                f.YapıştırToolStripMenuItem.PerformClick()
+                Assert.False(Directory.Exists(Path.Combine(yerel, "dd")))
+                Assert.False(f.YapıştırToolStripMenuItem.Enabled)
             End Sub)
     End Sub
 

@@ -121,6 +121,12 @@ Public Class RemoteTests
                 Sec(f.lvwRemote, "x")
                 f.DownloadToolStripMenuItem1.PerformClick()
                 Assert.True(File.Exists(Path.Combine(f.fd.SelectedPath, "x/y.txt")))
+                ' A folder chosen in a dialog has no trailing separator.
+                Dim secilen As String = YerelKlasor()
+                f.fd.SelectedPath = secilen
+                Sec(f.lvwRemote, "r.txt")
+                f.Button8.PerformClick()
+                Assert.True(File.Exists(Path.Combine(secilen, "r.txt")))
             End Sub)
     End Sub
 
@@ -252,12 +258,14 @@ Public Class RemoteTests
                 Dim f As Form1 = Baglan()
                 Dim kayit As String = Environment.GetEnvironmentVariable("EXPLORER_LOG")
                 File.Delete(kayit)
+                ' "@", ":" and "/" in the password stay inside the password part of the URL.
+                f.TextBox3.Text = "p@s:s/ x"
                 Olay(f.PictureBox5, "OnClick", EventArgs.Empty)
                 For i As Integer = 1 To 50
                     If File.Exists(kayit) Then Exit For
                     Threading.Thread.Sleep(100)
                 Next
-                Assert.Equal("ftp://demo:demo@127.0.0.1:2121", File.ReadAllText(kayit).Trim())
+                Assert.Equal("ftp://demo:p%40s%3As%2F%20x@127.0.0.1:2121", File.ReadAllText(kayit).Trim())
             End Sub)
     End Sub
 
