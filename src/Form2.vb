@@ -81,6 +81,7 @@ Public Class Form2
         requestfile.Write(bfile, 0, bfile.Length)
 
         requestfile.Close()
+        webrequest.GetResponse().Close()
         ProgressBar1.PerformStep()
         ' This delete is only reached after the upload succeeds. An exception above leaves the
         ' local file in place.
