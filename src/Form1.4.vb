@@ -135,11 +135,6 @@ Partial Public Class Form1
                 rnd = 1
             End If
 
-
-            If rnd = -1 Then
-                rnd = 1
-            End If
-
             ' "0,0" pads single digits ("02") and groups thousands ("1,234"). Double.Parse reads
             ' that text back with the same invariant culture, so "1,234" is 1234 in any locale.
             tut(1) = Double.Parse(rnd.ToString("0,0", System.Globalization.CultureInfo.InvariantCulture).ToString, System.Globalization.CultureInfo.InvariantCulture)
@@ -246,11 +241,6 @@ Partial Public Class Form1
                 End If
 
 
-                If rnd = -1 Then
-                    rnd = 1
-                End If
-
-
                 SubItems(1) = Double.Parse(rnd.ToString("0,0", System.Globalization.CultureInfo.InvariantCulture).ToString, System.Globalization.CultureInfo.InvariantCulture)
                 If simge(ext) Is Nothing Then
                     ' Image 1 marks files with no extension icon, and the Enter handler relies on
@@ -345,11 +335,6 @@ atla:
                 Dim rnd As Long = File.Size / 1024
 
                 If rnd = 0 Then
-                    rnd = 1
-                End If
-
-
-                If rnd = -1 Then
                     rnd = 1
                 End If
 

@@ -167,9 +167,6 @@ Partial Public Class Form1
                     If klasor_length = 0 Then
                         klasor_length = 1
                     End If
-                    If klasor_length = -1 Then
-                        klasor_length = 1
-                    End If
 
                     ' "0,0" formats 1234 as "1,234". Double.Parse then reads that string with the
                     ' invariant culture. Values below 10 format as "04" and parse as 4.
@@ -256,9 +253,6 @@ Partial Public Class Form1
                     ' dosya boyutu / KB
                     klasor_length = dosya.Length / 1024
                     If klasor_length = 0 Then
-                        klasor_length = 1
-                    End If
-                    If klasor_length = -1 Then
                         klasor_length = 1
                     End If
 

@@ -165,7 +165,8 @@ Partial Public Class Form1
             Exit Sub
 
         End If
-        ' A folder chosen in a dialog has no trailing backslash, and the file names are appended.
+        ' A folder chosen in a dialog has no trailing backslash, and the file names below are
+        ' appended to it.
         If Not Microsoft.VisualBasic.Right(fd.SelectedPath, 1) = "\" Then fd.SelectedPath = fd.SelectedPath & "\"
         For t As Integer = 0 To lvwRemote.SelectedItems.Count - 1
             Dim myListViewItem As ListViewItem = lvwRemote.SelectedItems(t)
@@ -183,11 +184,6 @@ Partial Public Class Form1
         Next
         TextBox1.AppendText("Completed" + Environment.NewLine)
 
-        ' Ensures a trailing backslash so that file names can be concatenated straight onto the
-        ' path below.
-        If Not Microsoft.VisualBasic.Right(fd.SelectedPath, 1) = "\" Then
-            fd.SelectedPath = fd.SelectedPath & "\"
-        End If
         lw.Items.Clear()
         Dim dir As New DirectoryInfo(fd.SelectedPath)
         Dim SubDir As DirectoryInfo() = dir.GetDirectories

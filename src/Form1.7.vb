@@ -313,9 +313,6 @@ durdu:
             If kilobytes = 0 Then
                 kilobytes = 1
             End If
-            If kilobytes = -1 Then
-                kilobytes = 1
-            End If
             lvs(1) = CStr(Double.Parse(kilobytes.ToString("0,0", System.Globalization.CultureInfo.InvariantCulture).ToString, System.Globalization.CultureInfo.InvariantCulture))
             currentSize = ImageSize.Small
             If Not simge(f.Extension) Is Nothing Then
@@ -486,10 +483,6 @@ savedosya:
             Dim kilobytes As Long = CLng(bytes / 1024)
             If kilobytes = 0 Then
                 kilobytes = 1
-            End If
-            If kilobytes = -1 Then
-                kilobytes = 1
-
             End If
             lvs(1) = CStr(Double.Parse(kilobytes.ToString("0,0", System.Globalization.CultureInfo.InvariantCulture).ToString, System.Globalization.CultureInfo.InvariantCulture))
             currentSize = ImageSize.Small

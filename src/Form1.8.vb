@@ -74,9 +74,6 @@ Partial Public Class Form1
                 bsize = 1
 
             End If
-            If bsize = -1 Then
-                bsize = 1
-            End If
             Dialog2.TextBox5.Text = Double.Parse(bsize.ToString("0,0", System.Globalization.CultureInfo.InvariantCulture).ToString, System.Globalization.CultureInfo.InvariantCulture) & " KB (" & uzunluk.ToString("0,0", System.Globalization.CultureInfo.InvariantCulture).ToString & " bayt)"
             Dialog2.TextBox6.Text = ""
 
@@ -231,9 +228,6 @@ Partial Public Class Form1
                         If bsize = 0 Then
                             bsize = 1
 
-                        End If
-                        If bsize = -1 Then
-                            bsize = 1
                         End If
                         Dialog2.TextBox5.Text = Double.Parse(bsize.ToString("0,0", System.Globalization.CultureInfo.InvariantCulture).ToString, System.Globalization.CultureInfo.InvariantCulture) & " KB (" & fi.Size.ToString("0,0", System.Globalization.CultureInfo.InvariantCulture).ToString & " bayt)"
 
