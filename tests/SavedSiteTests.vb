@@ -5,8 +5,10 @@ Public Class SavedSiteTests
     <Fact>
     Sub Connect_SavesSiteEncrypted_NextStartAndComboBoxFillIt()
         Run(Sub()
-                Dim f As Form1 = Baglan()
                 Dim kayit As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "sf", "127.0.0.1:2121")
+                ' A new site: no file left by another test.
+                If File.Exists(kayit) Then File.Delete(kayit)
+                Dim f As Form1 = Baglan()
                 Dim satirlar() As String = File.ReadAllLines(kayit)
                 Assert.Equal(3, satirlar.Length)
                 Assert.DoesNotContain("demo", satirlar(1))
