@@ -12,7 +12,7 @@ Partial Public Class Form1
 
         Else
             For i As Integer = 0 To lw.SelectedItems.Count - 1
-                If lw.SelectedItems.Item(i).ImageIndex = 0 Then
+                If lw.SelectedItems.Item(i).ImageIndex = Images.FOLDER Then
 
                     Dim tut As String
                     ' The folder is created with its own request. The first file upload needs it
@@ -20,7 +20,7 @@ Partial Public Class Form1
                     Dim request As FtpWebRequest = WebRequest.Create(server + "/" + client.CurrentDirectory + "/" + lw.SelectedItems.Item(i).Text)
 
                     request.Credentials = New NetworkCredential(TextBox2.Text, TextBox3.Text)
-                    request.Method = "MKD"
+                    request.Method = WebRequestMethods.Ftp.MakeDirectory
 
                     Dim response As FtpWebResponse = request.GetResponse()
                     response.Close()
@@ -28,11 +28,11 @@ Partial Public Class Form1
                     Dim liste As New Collection
                     Dim hedef As New DirectoryInfo(fd.SelectedPath + "/" + lw.SelectedItems.Item(i).Text)
                     Dim s As FileInfo()
-                    Dim sdf As FileInfo
+                    Dim dosya As FileInfo
                     s = hedef.GetFiles("*.*")
-                    For Each sdf In s
-                        liste.Add(sdf.Name)
-                    Next sdf
+                    For Each dosya In s
+                        liste.Add(dosya.Name)
+                    Next dosya
 
 
                     tut = client.CurrentDirectory
@@ -63,7 +63,7 @@ Partial Public Class Form1
         Dim request As FtpWebRequest = WebRequest.Create(server + "/" + client.CurrentDirectory + "/den2")
         request.Credentials = New NetworkCredential(TextBox2.Text, TextBox3.Text)
         request.KeepAlive = True
-        request.Method = "MKD"
+        request.Method = WebRequestMethods.Ftp.MakeDirectory
         Dim response As FtpWebResponse = request.GetResponse()
         response.Close()
 
@@ -85,7 +85,7 @@ Partial Public Class Form1
         ' only the new name as their second argument.
         Dim path As New FileInfo(fd.SelectedPath + lw.SelectedItems.Item(0).Text)
 
-        If lw.SelectedItems.Item(0).ImageIndex = 0 Then
+        If lw.SelectedItems.Item(0).ImageIndex = Images.FOLDER Then
             My.Computer.FileSystem.RenameDirectory(fd.SelectedPath + lw.SelectedItems.Item(0).Text, e.Label)
             ' F5 is routed through lw_KeyDown to rebuild the list after a folder rename.
             lw_KeyDown(lw, New KeyEventArgs(Keys.F5))
@@ -113,7 +113,7 @@ Partial Public Class Form1
         If lw.SelectedItems.Count > 0 Then
             Dim Item As ListViewItem
             Item = lw.SelectedItems(0)
-            If Item.ImageIndex = 0 Then
+            If Item.ImageIndex = Images.FOLDER Then
                 lw.Items.Clear()
                 '1. - klasor ise
                 If Microsoft.VisualBasic.Right(fd.SelectedPath, 1) <> "\" Then
@@ -123,15 +123,15 @@ Partial Public Class Form1
 
                 ' 2. - projeyi tekrar olusturalım
 
-                Dim klasor_length As Long
-                Dim sdfasdf As Integer
+                Dim kilobytes As Long
+                Dim i As Integer
 
 
                 ' Removes from the end down to index 2, so the indices still to be removed stay
                 ' valid. Images 0 and 1 are kept; index 0 is the folder icon.
                 If ımageList1.Images.Count > 3 Then
-                    For sdfasdf = ımageList1.Images.Count - 1 To 2 Step -1
-                        ımageList1.Images.RemoveAt(sdfasdf)
+                    For i = ımageList1.Images.Count - 1 To 2 Step -1
+                        ımageList1.Images.RemoveAt(i)
 
                     Next
                 End If
@@ -149,7 +149,7 @@ Partial Public Class Form1
                 ' "*.*" dene
                 Files = current_folder.GetFiles("*.*")
                 For Each klasor In Dir
-                    lw.Items.Add(klasor.Name, 0)
+                    lw.Items.Add(klasor.Name, Images.FOLDER)
 
                 Next
 
@@ -163,14 +163,14 @@ Partial Public Class Form1
                     ListeAdi(0) = dosya.Name
 
                     ' dosya boyutu / KB
-                    klasor_length = dosya.Length / 1024
-                    If klasor_length = 0 Then
-                        klasor_length = 1
+                    kilobytes = dosya.Length / 1024
+                    If kilobytes = 0 Then
+                        kilobytes = 1
                     End If
 
                     ' "0,0" formats 1234 as "1,234". Double.Parse then reads that string with the
                     ' invariant culture. Values below 10 format as "04" and parse as 4.
-                    ListeAdi(1) = Double.Parse(klasor_length.ToString("0,0", System.Globalization.CultureInfo.InvariantCulture).ToString(), System.Globalization.CultureInfo.InvariantCulture)
+                    ListeAdi(1) = Double.Parse(kilobytes.ToString("0,0", System.Globalization.CultureInfo.InvariantCulture).ToString(), System.Globalization.CultureInfo.InvariantCulture)
                     currentSize = ImageSize.Small
 
                     ' The associated icon is used only when simge returns Nothing for the
@@ -214,7 +214,6 @@ Partial Public Class Form1
                 lw.Items(i).Selected = True
             Next i
         End If
-        Dim x As Boolean = False
 
         Select Case e.KeyCode
             Case Keys.Delete
@@ -230,14 +229,14 @@ Partial Public Class Form1
                 Dim dosya As FileInfo
                 Dim Files As FileInfo()
                 Dim Dir As DirectoryInfo()
-                Dim klasor_length As Long
+                Dim kilobytes As Long
 
                 Dir = current_folder.GetDirectories
 
                 ' "*.*" dene
                 Files = current_folder.GetFiles("*.*")
                 For Each klasor In Dir
-                    lw.Items.Add(klasor.Name, 0)
+                    lw.Items.Add(klasor.Name, Images.FOLDER)
 
                 Next
 
@@ -251,12 +250,12 @@ Partial Public Class Form1
                     ListeAdi(0) = dosya.Name
 
                     ' dosya boyutu / KB
-                    klasor_length = dosya.Length / 1024
-                    If klasor_length = 0 Then
-                        klasor_length = 1
+                    kilobytes = dosya.Length / 1024
+                    If kilobytes = 0 Then
+                        kilobytes = 1
                     End If
 
-                    ListeAdi(1) = Double.Parse(klasor_length.ToString("0,0", System.Globalization.CultureInfo.InvariantCulture).ToString(), System.Globalization.CultureInfo.InvariantCulture)
+                    ListeAdi(1) = Double.Parse(kilobytes.ToString("0,0", System.Globalization.CultureInfo.InvariantCulture).ToString(), System.Globalization.CultureInfo.InvariantCulture)
                     currentSize = ImageSize.Small
 
                     If simge(dosya.Extension) Is Nothing Then
@@ -289,7 +288,6 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub lw_MouseMove(sender As Object, e As MouseEventArgs) Handles lw.MouseMove
         If e.Button = MouseButtons.Left AndAlso MouseIsDown Then
-            Dim Form1 As Object = Me
             Me.DoDragDrop("ulas", DragDropEffects.Copy)
 
         End If
@@ -317,7 +315,7 @@ Partial Public Class Form1
             For i As Integer = 0 To lw.SelectedItems.Count - 1
                 I2 = lw.SelectedItems.Item(i).Text
 
-                If lw.SelectedItems.Item(i).ImageIndex = 0 Then
+                If lw.SelectedItems.Item(i).ImageIndex = Images.FOLDER Then
                     liste.Clear()
                     ' bu bir klasor -> klasoru crate et
                     Dim sed As String = Microsoft.VisualBasic.Right(client.CurrentDirectory, Len(client.CurrentDirectory) - 1)
@@ -334,7 +332,7 @@ Partial Public Class Form1
 try_again:
                     Dim request As FtpWebRequest = WebRequest.Create(target)
                     request.Credentials = New NetworkCredential(TextBox2.Text, TextBox3.Text)
-                    request.Method = "MKD"
+                    request.Method = WebRequestMethods.Ftp.MakeDirectory
 
                     Try
                         'folder create
@@ -345,13 +343,13 @@ try_again:
                         Dim response As FtpWebResponse = ex.Response
                         If response IsNot Nothing AndAlso FtpStatusCode.ActionNotTakenFileUnavailable = response.StatusCode Then
                             response.Close()
-                            Dim abc As Integer
+                            Dim sonuc As Integer
 
-                            abc = MsgBox(lw.SelectedItems.Item(i).Text + " aldread exist. Do you want to overwrite it?", vbYesNo)
-                            If abc = vbYes Then
+                            sonuc = MsgBox(lw.SelectedItems.Item(i).Text + " aldread exist. Do you want to overwrite it?", vbYesNo)
+                            If sonuc = vbYes Then
                                 klasorsil(lw.SelectedItems.Item(i).Text)
                                 GoTo try_again
-                            ElseIf abc = vbNo Then
+                            ElseIf sonuc = vbNo Then
                                 ' ilerle reaches the ImageIndex check below, which sends folders
                                 ' on to devam2 without uploading anything more.
                                 GoTo ilerle
@@ -374,7 +372,7 @@ try_again:
 
                     Dim hedef As New DirectoryInfo(fd.SelectedPath + "/" + lw.SelectedItems.Item(i).Text)
                     Dim s As FileInfo()
-                    Dim sdf As FileInfo
+                    Dim dosya As FileInfo
                     s = hedef.GetFiles("*.*")
                     If sed <> "" Then
                         client.CurrentDirectory = sed + "/" + lw.SelectedItems.Item(i).Text
@@ -385,13 +383,13 @@ try_again:
                     client.CurrentDirectory = "/" + sed + "/" + lw.SelectedItems.Item(i).Text
 
                     ProgressBar2.Value = 0
-                    For Each sdf In s
+                    For Each dosya In s
                         ' iptal is checked before each file, so a stop takes effect between
                         ' uploads and never during one.
                         If iptal = True Then
                             GoTo durdu
                         End If
-                        Dim dosyaismi As String = fd.SelectedPath + "\" + lw.SelectedItems.Item(i).Text + "\" + sdf.Name
+                        Dim dosyaismi As String = fd.SelectedPath + "\" + lw.SelectedItems.Item(i).Text + "\" + dosya.Name
                         Dim hedefs As New FileInfo(dosyaismi)
                         client.Upload(hedefs, "")
                         TextBox1.AppendText(hedefs.Name + Environment.NewLine)
@@ -426,7 +424,7 @@ ilerle:
                 End If
 
 
-                If lw.SelectedItems.Item(i).ImageIndex = 0 Then
+                If lw.SelectedItems.Item(i).ImageIndex = Images.FOLDER Then
                     GoTo devam2
 
                 Else
@@ -443,7 +441,6 @@ ilerle:
                             Dim boyut1 As Long = dosya_yerel.Length() / 1024
                             Dim boyut2 As Long = fs / 1024
 
-                            boyut1 = Double.Parse(boyut1).ToString
                             boyut2 = Long.Parse(boyut2.ToString("0,0", System.Globalization.CultureInfo.InvariantCulture), System.Globalization.NumberStyles.AllowThousands, System.Globalization.CultureInfo.InvariantCulture)
                             ' Zero sizes are shown as 1 KB, so the prompt never reads "0 KB".
                             If boyut2 = 0 Then
@@ -452,11 +449,11 @@ ilerle:
                             If boyut1 = 0 Then
                                 boyut1 = 1
                             End If
-                            Dim http_sonuc As Integer
-                            http_sonuc = MsgBox("Do you want to replace " + lw.SelectedItems.Item(i).Text + "(" + boyut1.ToString("0", System.Globalization.CultureInfo.InvariantCulture) + " KB) with " + lw.SelectedItems.Item(i).Text + "(" & boyut2 & " KB) ?", vbYesNo)
+                            Dim yesno As Integer
+                            yesno = MsgBox("Do you want to replace " + lw.SelectedItems.Item(i).Text + "(" + boyut1.ToString("0", System.Globalization.CultureInfo.InvariantCulture) + " KB) with " + lw.SelectedItems.Item(i).Text + "(" & boyut2 & " KB) ?", vbYesNo)
 
-                            ' 6 is vbYes. Any other answer skips this file.
-                            If http_sonuc <> 6 Then
+                            ' Any answer but Yes skips this file.
+                            If yesno <> vbYes Then
                                 GoTo devam2
                             End If
 
@@ -532,7 +529,7 @@ durdu:
 
             Dim request As FtpWebRequest = WebRequest.Create(targets)
             request.Credentials = New NetworkCredential(TextBox2.Text, TextBox3.Text)
-            request.Method = "MKD"
+            request.Method = WebRequestMethods.Ftp.MakeDirectory
 
             Dim response As FtpWebResponse = request.GetResponse()
             response.Close()
@@ -551,16 +548,16 @@ durdu:
 
             Dim hedef As New DirectoryInfo(liste(g))
             Dim s As FileInfo()
-            Dim sdf As FileInfo
+            Dim dosya As FileInfo
             s = hedef.GetFiles("*.*")
             ProgressBar2.Value = 0
 
-            For Each sdf In s
+            For Each dosya In s
                 If iptal = True Then
                     client.CurrentDirectory = tut
                     Exit Sub
                 End If
-                Dim dosyaismi As FileInfo = New FileInfo(liste(g) & "\" & sdf.Name)
+                Dim dosyaismi As FileInfo = New FileInfo(liste(g) & "\" & dosya.Name)
 
                 client.Upload(dosyaismi, "")
                 TextBox1.AppendText(dosyaismi.Name + Environment.NewLine)
@@ -681,8 +678,6 @@ durdu:
 
     Private Sub Button7_Click(sender As Object, e As EventArgs)
 
-        Dim credentials As String() = GetCredentials()
-
         ProgressBar1.Step = 1
         ProgressBar1.PerformStep()
 
@@ -697,9 +692,6 @@ durdu:
             serv = server + "/" + sed + "/"
         End If
         client = New FtpClient(server + "/" + sed, TextBox2.Text, TextBox3.Text)
-
-        Dim tdfsf As String = client.CurrentDirectory
-
 
         LS("")
     End Sub
