@@ -17,7 +17,6 @@ Partial Public Class Form1
         ' Any failing step below is skipped and loading goes on, so a bad setting, missing folder
         ' or unreadable file leaves the related controls empty or at their defaults.
         On Error Resume Next
-        On Error Resume Next
         ' Only these three values change dformat. Any other setting leaves it as it was.
         If My.Settings.format = "28599" Then
             dformat = System.Text.Encoding.GetEncoding(28599)
@@ -34,9 +33,6 @@ Partial Public Class Form1
 
         iconsInfo = FileTypeAndIcon.RegisteredFileType.GetFileTypeAndIcon()
         currentSize = ImageSize.Large
-        For Each o In iconsInfo.Keys
-
-        Next
         ' The setting and the check box are inverse: owr False turns the overwrite prompt on.
         If My.Settings.owr = False Then
             CheckBox1.Checked = True
@@ -52,9 +48,9 @@ Partial Public Class Form1
             aFiles = di.GetFiles("*.*")
 
 
-            For Each fir As FileInfo In aFiles
-                If fir.Name = My.Settings.lf Then
-                    Dim fs As New System.IO.FileStream((Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\sf\" & fir.Name), IO.FileMode.Open)
+            For Each file As FileInfo In aFiles
+                If file.Name = My.Settings.lf Then
+                    Dim fs As New System.IO.FileStream((Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\sf\" & file.Name), IO.FileMode.Open)
                     Dim sr As New IO.StreamReader(fs)
                     Dim c As Integer
                     While Not sr.Peek = -1 And c < 3
@@ -83,7 +79,7 @@ Partial Public Class Form1
                     sr.Close()
 
                 End If
-                ComboBox1.Items.Add(fir.Name.Trim)
+                ComboBox1.Items.Add(file.Name.Trim)
             Next
         End If
 
@@ -116,7 +112,7 @@ Partial Public Class Form1
         ' Folders are added first with image 0 so they list above files. Each file appends its own
         ' image, so its index is the last one added.
         For Each DirFolder In Folders
-            lw.Items.Add(DirFolder.Name, 0)
+            lw.Items.Add(DirFolder.Name, Images.FOLDER)
 
         Next
 
@@ -202,7 +198,7 @@ Partial Public Class Form1
                 If File.FileName = "." Then
                     Continue For
                 End If
-                lvwRemote.Items.Add(File.FileName, 0)
+                lvwRemote.Items.Add(File.FileName, Images.FOLDER)
 
             End If
 
@@ -213,10 +209,8 @@ Partial Public Class Form1
 
             If (File.FileType = FtpFileInfo.DirectoryEntryTypes.File) Then
 
-                Dim titi As String
                 Dim ext As String
-                titi = File.FileName
-                Dim bol() As String = Split(titi, ".")
+                Dim bol() As String = Split(File.FileName, ".")
                 ' The extension is the text after the last dot. A name with no dot yields "." plus
                 ' the whole name.
                 ext = "." & bol(UBound(bol))
@@ -264,10 +258,8 @@ Partial Public Class Form1
             End If
 
         Next
-        Dim klasor As String
-        klasor = Strings.Right(client.CurrentDirectory, Len(client.CurrentDirectory) - 1)
 
-        If Strings.Right(client.CurrentDirectory, "1") <> "/" Then
+        If Strings.Right(client.CurrentDirectory, 1) <> "/" Then
 
         Else
             ComboBox2.Items.Add(client.CurrentDirectory.ToString)
@@ -303,7 +295,7 @@ atla:
                 If File.FileName = "." Then
                     Continue For
                 End If
-                lvwRemote.Items.Add(File.FileName, 0)
+                lvwRemote.Items.Add(File.FileName, Images.FOLDER)
 
             End If
 
@@ -314,10 +306,8 @@ atla:
 
             If (File.FileType = FtpFileInfo.DirectoryEntryTypes.File) Then
 
-                Dim titi As String
                 Dim ext As String
-                titi = File.FileName
-                Dim bol() As String = Split(titi, ".")
+                Dim bol() As String = Split(File.FileName, ".")
                 ext = "." & bol(UBound(bol))
 
 
@@ -377,7 +367,7 @@ atla:
 
             Dim tutucu As FtpWebRequest = DirectCast(WebRequest.Create(ryol), FtpWebRequest)
             tutucu.Credentials = New NetworkCredential(TextBox2.Text, TextBox3.Text)
-            tutucu.Method = "RENAME"
+            tutucu.Method = WebRequestMethods.Ftp.Rename
             tutucu.RenameTo = e.Label
 
             Try
@@ -406,7 +396,7 @@ atla:
 
 
             ' Image 0 marks directories. Files are ignored here.
-            If (selected.ImageIndex = 0) Then
+            If (selected.ImageIndex = Images.FOLDER) Then
 
                 If Not (selected.Text = "..") Then
                     ListRemoteDirectory(selected.Text + "/")
@@ -453,7 +443,6 @@ durum:
         ' and restored after each folder and at the end.
         tut = client.CurrentDirectory
         Dim files() As String = e.Data.GetData(DataFormats.FileDrop)
-        Dim directory As String
         If Not files Is Nothing Then
             fs = -1
 
@@ -473,12 +462,12 @@ durum:
                     End If
 
 tekrar:
-                    Dim ydagi As FtpWebRequest = DirectCast(FtpWebRequest.Create(klas), FtpWebRequest)
-                    ydagi.Credentials = New NetworkCredential(TextBox2.Text, TextBox3.Text)
-                    ydagi.Method = "MKD"
+                    Dim request As FtpWebRequest = DirectCast(FtpWebRequest.Create(klas), FtpWebRequest)
+                    request.Credentials = New NetworkCredential(TextBox2.Text, TextBox3.Text)
+                    request.Method = WebRequestMethods.Ftp.MakeDirectory
                     Try
-                        Dim azlist As FtpWebResponse = DirectCast(ydagi.GetResponse(), FtpWebResponse)
-                        azlist.Close()
+                        Dim response As FtpWebResponse = DirectCast(request.GetResponse(), FtpWebResponse)
+                        response.Close()
                         TextBox1.AppendText(gelendizin.Name & " has been created " & Environment.NewLine)
                     Catch ex As WebException
                         Dim response As FtpWebResponse = DirectCast(ex.Response, FtpWebResponse)
@@ -518,9 +507,9 @@ tekrar:
                     ' Only the folder's top-level files are sent here; subfolders are gathered by
                     ' GetDirectories and handled by dev. The bar's maximum is the file count, with
                     ' one step per file.
-                    For Each asdw In files2
-                        Dim gondorne As New IO.FileInfo(asingleFile & "\" & asdw.Name)
-                        client.Upload(gondorne, "")
+                    For Each dosya In files2
+                        Dim hedef As New IO.FileInfo(asingleFile & "\" & dosya.Name)
+                        client.Upload(hedef, "")
                         lbstatus.Text = gelendizin.Name & " uploading.."
 
                         ProgressBar2.Maximum = files2.Length
@@ -537,11 +526,11 @@ goster:
                 Else
 
                     liste.Clear()
-                    Dim gondursi As New IO.FileInfo(asingleFile)
+                    Dim dosya As New IO.FileInfo(asingleFile)
                     Dim ryol As String = Strings.Right(client.CurrentDirectory, Len(client.CurrentDirectory) - 1)
-                    Dim klasor As String = server & "/" & ryol & "/" & gondursi.Name
+                    Dim klasor As String = server & "/" & ryol & "/" & dosya.Name
                     If ryol = "" Then
-                        klasor = server & "/" & gondursi.Name
+                        klasor = server & "/" & dosya.Name
                     End If
 
 
@@ -551,16 +540,11 @@ goster:
                     If CheckBox1.Checked = True Then
                         If CheckIfFtpFileExists2(klasor) = True Then
 
-                            Dim HDD As New IO.FileInfo(asingleFile)
-
-                            Dim total As Long = (HDD.Length / 1024)
+                            Dim total As Long = (dosya.Length / 1024)
                             Dim fst As Long = fs / 1024
                             ' CheckIfFtpFileExists2 left the remote size in fs, which is the drop
                             ' flag again from here on.
                             fs = -1
-                            Dim donus As Double = Double.Parse(total)
-
-                            total = donus.ToString
                             fst = Long.Parse(fst.ToString("0,0", System.Globalization.CultureInfo.InvariantCulture), System.Globalization.NumberStyles.AllowThousands, System.Globalization.CultureInfo.InvariantCulture)
                             If fst = 0 Then
                                 fst = 1
@@ -569,8 +553,8 @@ goster:
                             If total = 0 Then
                                 total = 1
                             End If
-                            Dim seny As Integer = MsgBox("Do you want to replace " & gondursi.Name & "(" & total.ToString("0", System.Globalization.CultureInfo.InvariantCulture) & " KB) with " & gondursi.Name & "(" & fst & " KB) ?", MsgBoxStyle.YesNo)
-                            If seny <> vbYes Then
+                            Dim yesno As Integer = MsgBox("Do you want to replace " & dosya.Name & "(" & total.ToString("0", System.Globalization.CultureInfo.InvariantCulture) & " KB) with " & dosya.Name & "(" & fst & " KB) ?", MsgBoxStyle.YesNo)
+                            If yesno <> vbYes Then
 
                                 GoTo son
                             End If
@@ -578,11 +562,11 @@ goster:
                         End If
                     End If
 
-                    Dim gondorne As New IO.FileInfo(asingleFile)
+                    Dim hedef As New IO.FileInfo(asingleFile)
                     TextBox1.AppendText("Uploading Files" & Environment.NewLine)
-                    TextBox1.AppendText(gondorne.Name & Environment.NewLine)
-                    Label4.Text = gondorne.Name
-                    client.Upload(gondorne, "")
+                    TextBox1.AppendText(hedef.Name & Environment.NewLine)
+                    Label4.Text = hedef.Name
+                    client.Upload(hedef, "")
 son:
 
                 End If
@@ -629,7 +613,6 @@ son:
                 lvwRemote.Items(i).Selected = True
             Next
         End If
-        Dim silini As Boolean = False
         Select Case e.KeyCode
             Case Keys.Delete
                 e.Handled = True
@@ -654,7 +637,7 @@ son:
 
     Private Sub lvwRemote_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles lvwRemote.KeyPress
         Select Case AscW(e.KeyChar)
-            Case 13
+            Case Keys.Enter
                 If lvwRemote.SelectedItems.Count > 0 Then
                     Dim selected As ListViewItem = lvwRemote.SelectedItems(0)
                     ' Enter opens folders, which show image 0.
@@ -710,7 +693,6 @@ son:
             say = 0
             ProgressBar1.Value = 0
             ProgressBar2.Value = 0
-            Timer1.Enabled = False
             Exit Sub
         End If
     End Sub
