@@ -125,7 +125,6 @@ Partial Public Class Form1
         ' The file is downloaded to a copy of the same name in the user's AppData folder, and the
         ' editor reads that copy.
         Dim dosyax As New FileInfo(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) + "\" + lvwRemote.SelectedItems(0).Text)
-        Dim yol36 As String = Microsoft.VisualBasic.Right(client.CurrentDirectory, Len(client.CurrentDirectory) - 1)
         Dim dosyao As String = lvwRemote.SelectedItems(0).Text
         client.Download(dosyao, dosyax, False)
 
@@ -197,14 +196,14 @@ Partial Public Class Form1
         Dim sz As Long
         For Each dfile In dosyam
 
-            Dim ı As Icon = Icon.ExtractAssociatedIcon(fd.SelectedPath & dfile.Name)
+            Dim icn As Icon = Icon.ExtractAssociatedIcon(fd.SelectedPath & dfile.Name)
             Dim lwi As String() = New String(2) {}
             lwi(0) = dfile.Name
             sz = dfile.Length
             ' The "0,0" format groups digits with invariant commas and shows at least two digits,
             ' e.g. 1234567 gives "1,234,567" and 5 gives "05".
             lwi(1) = sz.ToString("0,0", System.Globalization.CultureInfo.InvariantCulture)
-            ımageList1.Images.Add(dfile.Name, ı)
+            ımageList1.Images.Add(dfile.Name, icn)
             ' The icon was just added to the image list, so its index is the last one.
             lw.Items.Add(New ListViewItem(lwi, ımageList1.Images.Count - 1))
         Next
