@@ -10,7 +10,7 @@ Partial Public Class Form1
     ''' Downloads a remote folder and all its subfolders into fd.SelectedPath, level by level, and
     ''' stops at the next file boundary once iptal is set.
     ''' </summary>
-    Private Overloads Sub klasorindir(ByVal folder As String)
+    Private Sub klasorindir(ByVal folder As String)
 
 
         If iptal = True Then Exit Sub
@@ -19,12 +19,12 @@ Partial Public Class Form1
         ' becomes host/pub/.
         Dim aktf As String = Strings.Right(client.CurrentDirectory, Len(client.CurrentDirectory) - 1)
 
-        Dim izin As String
+        Dim url As String
 
         If aktf = "" Then
-            izin = client.Hostname & "/"
+            url = client.Hostname & "/"
         Else
-            izin = client.Hostname & "/" & aktf & "/"
+            url = client.Hostname & "/" & aktf & "/"
         End If
         ' Saved so every subfolder listing below can restart from the same directory, because the
         ' paths in klsr are relative to it.
@@ -52,13 +52,13 @@ Partial Public Class Form1
 
                     ' The parent folder URL goes into dosya only once, before its first subfolder.
                     If bayrak = False Then
-                        dosya.Add(izin & folder, Nothing, Nothing, Nothing)
+                        dosya.Add(url & folder, Nothing, Nothing, Nothing)
                         bayrak = True
                     Else
                     End If
                     ' klsr holds the first level of subfolders, which the Do loop below walks.
                     klsr.Add(folder & "/" & fr.FileName, Nothing, Nothing, Nothing)
-                    dosya.Add(izin & folder & "/" & fr.FileName & "/", Nothing, Nothing, Nothing)
+                    dosya.Add(url & folder & "/" & fr.FileName & "/", Nothing, Nothing, Nothing)
 
                 End If
             End If
@@ -76,7 +76,7 @@ Partial Public Class Form1
                 If Not HedefKlasordeMi(indirdres & "\" & fr.FileName) Then Continue For
                 Directory.CreateDirectory(indirdres)
                 Dim reqftp As FtpWebRequest
-                reqftp = FtpWebRequest.Create(izin & folder & "/" & fr.FileName)
+                reqftp = FtpWebRequest.Create(url & folder & "/" & fr.FileName)
 
                 reqftp.Credentials = New NetworkCredential(TextBox2.Text, TextBox3.Text)
 
@@ -92,7 +92,7 @@ Partial Public Class Form1
 
                 Dim outFile As Stream
 
-                outFile = File.Create(indirdres & "\\" & fr.FileName)
+                outFile = File.Create(indirdres & "\" & fr.FileName)
                 ' Starts at 1 so the loop runs at least once. Read returns 0 only at the end of
                 ' the stream.
                 bytesRead = 1
@@ -110,10 +110,6 @@ Partial Public Class Form1
                 outFile.Close()
 
                 Reader.Close()
-                Try
-                Catch ex As Exception
-
-                End Try
 
                 resp = reqftp.GetResponse
 
@@ -156,12 +152,12 @@ Partial Public Class Form1
 
                             Else
                                 klsr1.Add(w & "/" & fr.FileName, Nothing, Nothing, Nothing)
-                                dosya.Add(izin & w & "/" & fr.FileName & "/", Nothing, Nothing, Nothing)
+                                dosya.Add(url & w & "/" & fr.FileName & "/", Nothing, Nothing, Nothing)
                             End If
 
 
                         Else
-                            Dim dizin As Object = izin & w & "/" & fr.FileName
+                            Dim dizin As Object = url & w & "/" & fr.FileName
                             If iptal = True Then
                                 GoTo durdu
                             End If
@@ -202,17 +198,11 @@ Partial Public Class Form1
 
                             outFile.Close()
                             Reader.Close()
-                            Try
-                            Catch ex As Exception
-
-                            End Try
                         End If
 
                     Next
                 Next
                 If klsr1.Count < 1 Then
-                    For i = dosya.Count To 1 Step -1
-                    Next
                     Exit Do
                 End If
                 ' The next level becomes the work list. It is copied item by item because klsr1 is
@@ -300,7 +290,7 @@ durdu:
         Dim dirs() As IO.DirectoryInfo = dInfo.GetDirectories()
         Dim files() As IO.FileInfo = dInfo.GetFiles("*.*")
         For Each d As IO.DirectoryInfo In dirs
-            lw.Items.Add(d.Name, 0)
+            lw.Items.Add(d.Name, Images.FOLDER)
         Next
 
         For Each f As IO.FileInfo In files
@@ -335,8 +325,6 @@ durdu:
 
         TextBox4.AppendText("Bağlanılıyor--------" & Environment.NewLine)
         ProgressBar1.Style = ProgressBarStyle.Marquee
-        Dim credentials As String() = GetCredentials()
-
 
         ' Connects and lists the root, then saves the account under %AppData%\sf\<site>.
         server = "ftp://" & ComboBox1.Text
@@ -470,7 +458,7 @@ savedosya:
         Dim dirs() As IO.DirectoryInfo = dInfo.GetDirectories()
         Dim files() As IO.FileInfo = dInfo.GetFiles("*.*")
         For Each d As IO.DirectoryInfo In dirs
-            lw.Items.Add(d.Name, 0)
+            lw.Items.Add(d.Name, Images.FOLDER)
         Next
 
         For Each f As IO.FileInfo In files
@@ -519,11 +507,11 @@ savedosya:
             IO.File.Delete(DOSYA)
         End If
 
-        Dim benden As String = ComboBox1.Text
+        Dim site As String = ComboBox1.Text
 
 
         For Each oge In ComboBox1.Items
-            If (oge = benden) Then
+            If (oge = site) Then
                 ComboBox1.Items.Remove(oge)
                 ' Leaves the loop right after Remove, because changing Items during For Each would
                 ' fail on the next step.
