@@ -17,7 +17,7 @@ Partial Public Class Form1
         Dim uzunluk As Long
         ftpd = client.CurrentDirectory
         Dim yol As String = client.CurrentDirectory
-        Dim tp As String
+        Dim diger As String
 
         If Not client.CurrentDirectory = "/" Then
             ' A trailing slash is added unless the folder is the root, so yol & name gives
@@ -34,21 +34,18 @@ Partial Public Class Form1
 
 
         ' With several items selected, sizes are summed and the permission shown is taken only
-        ' from the first selected item (liste = 0).
+        ' from the first selected item (i = 0).
         If lvwRemote.SelectedItems.Count > 1 Then
-            Dim files As ListViewItem
 
-            For liste As Integer = 0 To lvwRemote.SelectedItems.Count - 1
-                files = lvwRemote.SelectedItems(liste)
-
+            For i As Integer = 0 To lvwRemote.SelectedItems.Count - 1
 
                 ' Items are matched to listing entries by name alone, so each selected name must
                 ' appear in RemoteDir to be counted.
                 For Each fi As FtpFileInfo In RemoteDir
-                    If fi.FileName = lvwRemote.SelectedItems(liste).Text Then
+                    If fi.FileName = lvwRemote.SelectedItems(i).Text Then
                         chmlist.Add(yol & fi.FileName)
                         uzunluk += fi.Size
-                        If liste = 0 Then
+                        If i = 0 Then
                             per = fi.Permission
                         End If
                     End If
@@ -88,7 +85,7 @@ Partial Public Class Form1
                 If fi.FileName = lvwRemote.SelectedItems(0).Text Then
                     per = fi.Permission
                     Dim dosya As String = fi.FileName
-                    Dim sayac As String
+                    Dim sahip As String
                     Dim grup As String
 
                     ' Characters 0-2, 3-5 and 6-8 of the permission string form the owner, group
@@ -96,11 +93,11 @@ Partial Public Class Form1
                     For I As Integer = 0 To per.Count - 1
 
                         If I <= 2 Then
-                            sayac += per(I)
+                            sahip += per(I)
                         ElseIf I <= 5 Then
                             grup += per(I)
                         ElseIf I <= 8 Then
-                            tp += per(I)
+                            diger += per(I)
                         End If
                     Next
                     Dim cl As New Collection
@@ -113,12 +110,12 @@ Partial Public Class Form1
                     cl.Add("rw-")
 
                     cl.Add("rwx")
-                    Dim sayacfa As String
+                    Dim izin As String
                     For I As Integer = 1 To cl.Count
 
-                        If cl(I) = sayac Then
+                        If cl(I) = sahip Then
 
-                            sayacfa = I - 1
+                            izin = I - 1
 
 
                         End If
@@ -130,14 +127,14 @@ Partial Public Class Form1
                             ' In VB, & binds more loosely than -, so I - 1 is computed first and
                             ' its digit is appended. A triplet that matches no entry adds no
                             ' digit, which leaves the result shorter.
-                            sayacfa = sayacfa & I - 1
+                            izin = izin & I - 1
                         End If
 
                     Next
                     For I As Integer = 1 To cl.Count
-                        If cl(I) = tp Then
+                        If cl(I) = diger Then
 
-                            sayacfa = sayacfa & I - 1
+                            izin = izin & I - 1
                         End If
 
                     Next
@@ -177,7 +174,7 @@ Partial Public Class Form1
                     a = lvwRemote.SelectedItems(0)
                     ' ImageIndex 0 marks a folder in both lvwRemote and lw. Every folder/file
                     ' branch in this form depends on that.
-                    If a.ImageIndex = 0 Then
+                    If a.ImageIndex = Images.FOLDER Then
 
                         Dialog2.Show()
                         Dialog2.PictureBox1.Image = My.Resources._1346715166_folder
@@ -201,7 +198,7 @@ Partial Public Class Form1
 
 
                         Dialog2.TextBox6.Text = fi.FileDateTime
-                        Dialog2.TextBox7.Text = sayacfa
+                        Dialog2.TextBox7.Text = izin
                         client.CurrentDirectory = ftpd
                         currentSize = Form1.ImageSize.Small
 
@@ -232,7 +229,7 @@ Partial Public Class Form1
                         Dialog2.TextBox5.Text = Double.Parse(bsize.ToString("0,0", System.Globalization.CultureInfo.InvariantCulture).ToString, System.Globalization.CultureInfo.InvariantCulture) & " KB (" & fi.Size.ToString("0,0", System.Globalization.CultureInfo.InvariantCulture).ToString & " bayt)"
 
                         Dialog2.TextBox6.Text = fi.FileDateTime
-                        Dialog2.TextBox7.Text = sayacfa
+                        Dialog2.TextBox7.Text = izin
 
                     End If
                 End If
@@ -249,7 +246,7 @@ Partial Public Class Form1
         Dim u, g, y As String
         Dim dosya As String
         dosya = per
-        Dim sayac As String
+        Dim izin As String
         For I As Integer = 0 To dosya.Count - 1
             If I <= 2 Then
                 u += dosya(I)
@@ -272,7 +269,7 @@ Partial Public Class Form1
         cl.Add("rwx")
         For I As Integer = 1 To cl.Count
             If cl(I) = u Then
-                sayac = I - 1
+                izin = I - 1
 
 
             End If
@@ -281,17 +278,17 @@ Partial Public Class Form1
             If cl(I) = g Then
                 ' Digits are appended as text, not added. A triplet with no match contributes
                 ' nothing.
-                sayac = sayac & CStr(I - 1)
+                izin = izin & CStr(I - 1)
 
             End If
         Next
         For I As Integer = 1 To cl.Count
             If cl(I) = y Then
-                sayac = sayac & CStr(I - 1)
+                izin = izin & CStr(I - 1)
 
             End If
         Next
-        chmb = sayac
+        chmb = izin
     End Function
 
 
@@ -331,7 +328,7 @@ Partial Public Class Form1
         Dialog4.Close()
         currentSize = Form1.ImageSize.Large
 
-        If lw.SelectedItems(0).ImageIndex = 0 Then
+        If lw.SelectedItems(0).ImageIndex = Images.FOLDER Then
             Dialog4.Show()
             Dim qsize As Long
 
@@ -418,19 +415,18 @@ Partial Public Class Form1
 
         If lw.SelectedItems.Count < 1 Then Exit Sub
         Dim sonuc As Integer
-        ' A value of 7 is MsgBoxResult.No. Answering No skips every item, but the refresh below is
-        ' still sent.
+        ' Answering No skips every item, but the refresh below is still sent.
         sonuc = MsgBox(" Do you want to delete items?", MsgBoxStyle.YesNo)
         For I As Integer = 0 To lw.SelectedItems.Count - 1
-            If sonuc = 7 Then
+            If sonuc = vbNo Then
                 Continue For
             End If
-            If lw.SelectedItems(I).ImageIndex = 0 Then
+            If lw.SelectedItems(I).ImageIndex = Images.FOLDER Then
                 ' Passing True deletes the folder together with everything inside it.
                 System.IO.Directory.Delete(fd.SelectedPath & lw.SelectedItems(I).Text, True)
             Else
-                Dim munis As New System.IO.FileInfo(fd.SelectedPath & lw.SelectedItems(I).Text)
-                munis.Delete()
+                Dim dosya As New System.IO.FileInfo(fd.SelectedPath & lw.SelectedItems(I).Text)
+                dosya.Delete()
 
             End If
 
@@ -470,7 +466,7 @@ Partial Public Class Form1
             Dim file As New IO.FileInfo(fd.SelectedPath & lw.SelectedItems(I).Text)
 
 
-            If lw.SelectedItems(I).ImageIndex = 0 Then
+            If lw.SelectedItems(I).ImageIndex = Images.FOLDER Then
                 copy3.Add(fd.SelectedPath & lw.SelectedItems(I).Text)
                 copy4.Add(lw.SelectedItems(I).Text)
 
@@ -571,7 +567,7 @@ yenile:
             Dim file As New IO.FileInfo(fd.SelectedPath & lw.SelectedItems(I).Text)
 
 
-            If lw.SelectedItems(I).ImageIndex = 0 Then
+            If lw.SelectedItems(I).ImageIndex = Images.FOLDER Then
                 copy3.Add(fd.SelectedPath & lw.SelectedItems(I).Text)
                 copy4.Add(lw.SelectedItems(I).Text)
 
