@@ -452,7 +452,7 @@ durum:
                 If System.IO.Directory.Exists(asingleFile) Then
                     Dim gelendizin As New IO.DirectoryInfo(asingleFile)
                     liste.Clear()
-                    I2 = gelendizin.Name
+                    klasorAdi = gelendizin.Name
                     ' This is the current directory without its first character. Empty means the
                     ' root, which needs no middle separator.
                     Dim ryot As String = Strings.Right(client.CurrentDirectory, Len(client.CurrentDirectory) - 1)

@@ -313,7 +313,7 @@ Partial Public Class Form1
             TextBox1.AppendText("Uploading Files" + Environment.NewLine)
 
             For i As Integer = 0 To lw.SelectedItems.Count - 1
-                I2 = lw.SelectedItems.Item(i).Text
+                klasorAdi = lw.SelectedItems.Item(i).Text
 
                 If lw.SelectedItems.Item(i).ImageIndex = Images.FOLDER Then
                     liste.Clear()
@@ -511,20 +511,20 @@ durdu:
         For g As Integer = liste.Count To 1 Step -1
 
             Dim b() As String
-            ' b(1) is the text after the first occurrence of I2 followed by the folder separator
-            ' (a backslash on Windows). Example: liste(g) "C:\src\site\img\icons" with I2 "site"
-            ' gives b(1) "img\icons".
-            b = Split(liste(g), I2 & IO.Path.DirectorySeparatorChar)
+            ' b(1) is the text after the first occurrence of klasorAdi followed by the folder
+            ' separator (a backslash on Windows). Example: liste(g) "C:\src\site\img\icons" with
+            ' klasorAdi "site" gives b(1) "img\icons".
+            b = Split(liste(g), klasorAdi & IO.Path.DirectorySeparatorChar)
 
             ' client.CurrentDirectory is reset to tut at the end of every pass, so each target is
             ' built from the starting remote folder.
             Dim sed As String = Microsoft.VisualBasic.Right(client.CurrentDirectory, Len(client.CurrentDirectory) - 1)
 
-            Dim targets As String = server + "/" + sed + "/" & I2 & "/" & b(1)
+            Dim targets As String = server + "/" + sed + "/" & klasorAdi & "/" & b(1)
 
 
             If sed = "" Then
-                targets = server + "/" & I2 & "/" & b(1)
+                targets = server + "/" & klasorAdi & "/" & b(1)
             End If
 
             Dim request As FtpWebRequest = WebRequest.Create(targets)
@@ -537,10 +537,10 @@ durdu:
             TextBox1.AppendText(b(1) + " has been created" + Environment.NewLine)
             'folder created
 
-            client.CurrentDirectory = sed + "/" & I2 & "/" & b(1)
+            client.CurrentDirectory = sed + "/" & klasorAdi & "/" & b(1)
 
             If sed <> "" Then
-                client.CurrentDirectory = "/" + sed + "/" & I2 & "/" & b(1)
+                client.CurrentDirectory = "/" + sed + "/" & klasorAdi & "/" & b(1)
             End If
 
             'upload items in folder

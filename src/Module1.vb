@@ -9,7 +9,7 @@ Module Module1
     Public ip As String
     Public ryol As String
     Public tut As String
-    Public I2 As String
+    Public klasorAdi As String
     Public kaydos As String
     Public kaytut As String
     Public pryol As String
