@@ -2,7 +2,7 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
     Public Enum ImageSize
-        [Small]
+        Small
         Large
     End Enum
 
@@ -79,7 +79,7 @@ yenile:
         Dim fi As New System.IO.FileInfo(fd.SelectedPath & lw.SelectedItems(0).Text)
 
         ' ImageIndex 0 marks a folder row, and any other index is renamed as a file.
-        If lw.SelectedItems(0).ImageIndex = 0 Then
+        If lw.SelectedItems(0).ImageIndex = Images.FOLDER Then
             Dim newname2 As String
             newname2 = InputBox("New Name", "Rename", fi.Name)
             If newname2 = "" Then Exit Sub

@@ -106,7 +106,7 @@ Public Class Form2
         Dim pos As Integer
         pos = RichTextBox1.SelectionStart()
         line = RichTextBox1.GetLineFromCharIndex(pos)
-        If line = "0" Then
+        If line = 0 Then
             Text1.Text = "1"
 
         Else
@@ -114,8 +114,6 @@ Public Class Form2
             Text1.Text += 1
 
         End If
-
-        line = RichTextBox1.SelectionStart
 
     End Sub
 
