@@ -455,9 +455,9 @@ durum:
                     klasorAdi = gelendizin.Name
                     ' This is the current directory without its first character. Empty means the
                     ' root, which needs no middle separator.
-                    Dim ryot As String = Strings.Right(client.CurrentDirectory, Len(client.CurrentDirectory) - 1)
-                    Dim klas As String = server & "/" & ryot & "/" & gelendizin.Name
-                    If ryot = "" Then
+                    Dim ryol As String = Strings.Right(client.CurrentDirectory, Len(client.CurrentDirectory) - 1)
+                    Dim klas As String = server & "/" & ryol & "/" & gelendizin.Name
+                    If ryol = "" Then
                         klas = server & "/" & gelendizin.Name
                     End If
 
@@ -496,10 +496,10 @@ tekrar:
 
                     Dim files2() As IO.FileInfo = dir.GetFiles("*.*")
 
-                    If Not ryot = "" Then client.CurrentDirectory = ryot & "/" & gelendizin.Name
+                    If Not ryol = "" Then client.CurrentDirectory = ryol & "/" & gelendizin.Name
                     ' The files below are sent with an empty target name while
                     ' client.CurrentDirectory points at the new folder.
-                    client.CurrentDirectory = "/" & ryot & "/" & gelendizin.Name
+                    client.CurrentDirectory = "/" & ryol & "/" & gelendizin.Name
 
                     ProgressBar2.Value = 0
 
