@@ -562,11 +562,10 @@ goster:
                         End If
                     End If
 
-                    Dim hedef As New IO.FileInfo(asingleFile)
                     TextBox1.AppendText("Uploading Files" & Environment.NewLine)
-                    TextBox1.AppendText(hedef.Name & Environment.NewLine)
-                    Label4.Text = hedef.Name
-                    client.Upload(hedef, "")
+                    TextBox1.AppendText(dosya.Name & Environment.NewLine)
+                    Label4.Text = dosya.Name
+                    client.Upload(dosya, "")
 son:
 
                 End If
