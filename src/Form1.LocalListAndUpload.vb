@@ -77,7 +77,7 @@ Partial Public Class Form1
             Exit Sub
         End If
 
-        If lw.SelectedItems.Count < 0 Then
+        If lw.SelectedItems.Count < 1 Then
             Exit Sub
         End If
 
