@@ -545,7 +545,6 @@ goster:
                             ' CheckIfFtpFileExists2 left the remote size in fs, which is the drop
                             ' flag again from here on.
                             fs = -1
-                            fst = Long.Parse(fst.ToString("0,0", System.Globalization.CultureInfo.InvariantCulture), System.Globalization.NumberStyles.AllowThousands, System.Globalization.CultureInfo.InvariantCulture)
                             If fst = 0 Then
                                 fst = 1
                             End If

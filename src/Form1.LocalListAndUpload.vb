@@ -441,7 +441,6 @@ ilerle:
                             Dim boyut1 As Long = dosya_yerel.Length() / 1024
                             Dim boyut2 As Long = fs / 1024
 
-                            boyut2 = Long.Parse(boyut2.ToString("0,0", System.Globalization.CultureInfo.InvariantCulture), System.Globalization.NumberStyles.AllowThousands, System.Globalization.CultureInfo.InvariantCulture)
                             ' Zero sizes are shown as 1 KB, so the prompt never reads "0 KB".
                             If boyut2 = 0 Then
                                 boyut2 = 1
